@@ -1,0 +1,4 @@
+Partial Public Class fmEvraLin
+    Inherits System.Windows.Forms.Form
+
+End Class
