@@ -75,7 +75,7 @@ L1:     ErrorSave("getIP", "")
             txtRepeater.Text = "repeater.example"
         End If
 
-        gINIFile = App.Path & ".\EvraLin.ini"
+        gINIFile = App.Path & "\EvraLin.ini"
         ' These are relative paths, so the LOG and ERR files resolve against the current working
         ' directory rather than App.Path.
         gLOGFile = ".\EvraLin.LOG"
