@@ -40,7 +40,7 @@ Public Class FitsFTP
                 Using loReader As New StreamReader(loResp.GetResponseStream())
                     Do While loReader.Peek() >= 0
                         Dim lsName As String = Trim(loReader.ReadLine())
-                        If lsName <> "" Then loNames.Add(Path.GetFileName(lsName))
+                        If lsName <> "" And lsName <> "." And lsName <> ".." Then loNames.Add(Path.GetFileName(lsName))
                     Loop
                 End Using
             End Using

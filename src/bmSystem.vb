@@ -42,13 +42,27 @@ Public Module bmSystem
         End Using
     End Function
 
-    ''' <summary>By process name without ".exe", such as "winvnc".</summary>
+    ''' <summary>
+    ''' The running processes named psName, without ".exe" ("winvnc"); mono names a native process
+    ''' by its whole path, so the name is taken after the last folder.
+    ''' </summary>
+    Private Function ProcessesNamed(ByVal psName As String) As List(Of Process)
+        Dim loFound As New List(Of Process)
+        For Each loProc As Process In Process.GetProcesses()
+            Try
+                If IO.Path.GetFileName(loProc.ProcessName) = psName Then loFound.Add(loProc)
+            Catch ex As Exception
+            End Try
+        Next
+        Return loFound
+    End Function
+
     Public Function IsProcessRunning(ByVal psName As String) As Boolean
-        Return Process.GetProcessesByName(psName).Length > 0
+        Return ProcessesNamed(psName).Count > 0
     End Function
 
     Public Sub KillProcessFS(ByVal psName As String)
-        For Each loProc As Process In Process.GetProcessesByName(psName)
+        For Each loProc As Process In ProcessesNamed(psName)
             Try
                 loProc.Kill()
                 loProc.WaitForExit(3000)

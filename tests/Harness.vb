@@ -1,19 +1,32 @@
 Option Compare Text
 
+Imports System.Net
+Imports System.Net.Sockets
 Imports System.Reflection
 
 ''' <summary>
 ''' Starts fmMain as the program does and clicks its buttons, answering every modal window that a
 ''' click opens: message boxes are recorded and answered with a button's text; other dialogs go to
-''' the test's own handler.
+''' the test's own handler. The host programs' stand-ins (stubs/) record into StubLog.
 ''' </summary>
 Public Module Harness
 
+    Public ReadOnly StubLog As String = Path.Combine(Path.GetTempPath(), "evralin-tests-stubs.log")
+
+    ''' <summary>A new fmMain, loaded and shown; its start must show no message.</summary>
     Public Function StartMain() As fmMain
-        Dim loForm As New fmMain()
-        loForm.Show()
-        Application.DoEvents()
+        Environment.SetEnvironmentVariable("EVRALIN_STUB_LOG", StubLog)
+        File.Delete(StubLog)
+        Dim loForm As fmMain = Nothing
+        Assert.Empty(Answering(Sub()
+                                   loForm = New fmMain()
+                                   loForm.Show()
+                               End Sub))
         Return loForm
+    End Function
+
+    Public Function StubCalls() As String
+        Return If(File.Exists(StubLog), File.ReadAllText(StubLog), "")
     End Function
 
     ''' <summary>The text of every message box shown while poAction ran.</summary>
@@ -47,10 +60,15 @@ Public Module Harness
     End Function
 
     ''' <summary>Clicks poButton on its own tab, as a user would.</summary>
-    Public Function Click(ByVal poButton As Control, Optional ByVal psButton As String = "OK", Optional ByVal poDialog As Action(Of Form) = Nothing) As List(Of String)
+    Public Function Click(ByVal poButton As Button, Optional ByVal psButton As String = "OK", Optional ByVal poDialog As Action(Of Form) = Nothing) As List(Of String)
         Dim loPage = TryCast(poButton.Parent, TabPage)
         If loPage IsNot Nothing Then CType(loPage.Parent, TabControl).SelectedTab = loPage
-        Return Answering(Sub() CType(poButton, Button).PerformClick(), psButton, poDialog)
+        Return Answering(Sub() poButton.PerformClick(), psButton, poDialog)
+    End Function
+
+    ''' <summary>Raises the double click a user makes on poControl.</summary>
+    Public Function DoubleClick(ByVal poControl As Control) As List(Of String)
+        Return Answering(Sub() GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(poControl, {EventArgs.Empty}))
     End Function
 
     ''' <summary>A file dialog's answer: OK with psFile (a folder for a folder dialog).</summary>
@@ -60,6 +78,44 @@ Public Module Harness
                    If TypeOf loOwner Is FileDialog Then CType(loOwner, FileDialog).FileName = psFile Else CType(loOwner, FolderBrowserDialog).SelectedPath = psFile
                    loForm.DialogResult = DialogResult.OK
                End Sub
+    End Function
+
+    ''' <summary>A dialog of this program: its text box (if any) gets psText, then psButton is clicked.</summary>
+    Public Function Answer(ByVal psText As String, ByVal psButton As String) As Action(Of Form)
+        Return Sub(loForm)
+                   For Each loBox In loForm.Controls.OfType(Of TextBox)()
+                       loBox.Text = psText
+                   Next
+                   For Each loList In loForm.Controls.OfType(Of ListBox)()
+                       loList.SelectedItem = psText
+                   Next
+                   loForm.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of Button)()).First(Function(b) b.Name = psButton).PerformClick()
+               End Sub
+    End Function
+
+    Public Function NewTempDir() As String
+        Dim lsDir = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(lsDir)
+        Return lsDir
+    End Function
+
+    ''' <summary>A printer on 127.0.0.1:9100: the bytes of one connection, once it closes.</summary>
+    Public Function PrinterListener() As Func(Of Byte())
+        Dim loListener As New TcpListener(IPAddress.Loopback, 9100)
+        loListener.Server.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, True)
+        loListener.Start()
+        Dim loTask = Threading.Tasks.Task.Run(
+            Function()
+                Using loClient = loListener.AcceptTcpClient(), loBytes As New MemoryStream
+                    loClient.GetStream().CopyTo(loBytes)
+                    loListener.Stop()
+                    Return loBytes.ToArray()
+                End Using
+            End Function)
+        Return Function()
+                   If Not loTask.Wait(5000) Then loListener.Stop()
+                   Return loTask.Result
+               End Function
     End Function
 
 End Module
