@@ -71,12 +71,18 @@ Public Module Harness
         Return Answering(Sub() GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(poControl, {EventArgs.Empty}))
     End Function
 
-    ''' <summary>A file dialog's answer: OK with psFile (a folder for a folder dialog).</summary>
+    ''' <summary>A file dialog's answer: psFile typed in (a folder for a folder dialog), then OK.</summary>
     Public Function ChooseFile(ByVal psFile As String) As Action(Of Form)
         Return Sub(loForm)
-                   Dim loOwner = loForm.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(loForm)
-                   If TypeOf loOwner Is FileDialog Then CType(loOwner, FileDialog).FileName = psFile Else CType(loOwner, FolderBrowserDialog).SelectedPath = psFile
-                   loForm.DialogResult = DialogResult.OK
+                   Dim loFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+                   Dim loOwner = loForm.GetType().GetField("owner", loFlags).GetValue(loForm)
+                   If TypeOf loOwner Is FileDialog Then
+                       CType(GetType(FileDialog).GetField("fileNameComboBox", loFlags).GetValue(loOwner), ComboBox).Text = psFile
+                       CType(GetType(FileDialog).GetField("openSaveButton", loFlags).GetValue(loOwner), Button).PerformClick()
+                   Else
+                       CType(loOwner, FolderBrowserDialog).SelectedPath = psFile
+                       CType(GetType(FolderBrowserDialog).GetField("okButton", loFlags).GetValue(loOwner), Button).PerformClick()
+                   End If
                End Sub
     End Function
 
