@@ -112,7 +112,7 @@ ErrHandler:
         On Error GoTo EH
         Dim FTP As FitsFTP
         Dim lsMsg As String = ""
-        Dim lsExe As String = App.Path & "\" & App.EXEName & ".exe"
+        Dim lsExe As String = IO.Path.Combine(App.Path, App.EXEName & ".exe")
         Dim lsPart() As String = Split(txtFTP.Text & ",store,store", ",")
 
         Me.Cursor = Cursors.WaitCursor

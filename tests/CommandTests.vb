@@ -36,12 +36,12 @@ Public Class CommandTests
     Public Sub ConsoleTelnetAndFtpScriptOpenInCmd()
         moForm.txtCMD.Text = "echo 1"
         moForm.txtFTP.Text = "127.0.0.1"
-        moForm.txtPort.Text = "21"
+        moForm.txtPort.Text = "1"
         Assert.Empty(Click(moForm.cmdCMD))
         Assert.Empty(Click(moForm.cmdTelnet))
         Threading.Thread.Sleep(500)
         Assert.Contains("cmd /k echo 1", StubCalls())
-        Assert.Contains("cmd /k telnet 127.0.0.1 21", StubCalls())
+        Assert.Contains("cmd /k telnet 127.0.0.1 1", StubCalls())
     End Sub
 
     <Fact>
@@ -50,7 +50,7 @@ Public Class CommandTests
         Assert.Empty(Click(moForm.cmdGPedit))
         Assert.Empty(Click(moForm.cmdControl))
         Threading.Thread.Sleep(500)
-        Assert.Equal({"Control.exe ", "gpedit.msc ", "msconfig "}, File.ReadAllLines(StubLog).OrderBy(Function(s) s, StringComparer.Ordinal))
+        Assert.Equal({"Control.exe ", "gpedit.msc ", "msconfig "}, StubLines())
     End Sub
 
     <Fact>
@@ -62,7 +62,7 @@ Public Class CommandTests
         moForm.cboLog.SelectedIndex = 0
         Assert.Empty(DoubleClick(moForm.lblDate))
         Threading.Thread.Sleep(500)
-        Assert.Equal({"notepad " & lsFile, "notepad " & lsFile, "notepad " & moForm.cboLog.Items(0), "notepad " & gLOGFile}, File.ReadAllLines(StubLog))
+        Assert.Equal({"notepad " & lsFile, "notepad " & lsFile, "notepad " & CStr(moForm.cboLog.Items(0)), "notepad " & gLOGFile}.OrderBy(Function(s) s, StringComparer.Ordinal), StubLines())
     End Sub
 
     <Fact>

@@ -32,6 +32,7 @@ Public Class FtpTests
         Assert.Contains("cmdFTPPassive_Click", Assert.Single(Click(moForm.cmdTestFTP)))
     End Sub
 
+    ''' <summary>Under the tests the program is the runner, so the restarted runner prints its usage.</summary>
     <Fact>
     Public Sub SelfUpdateFetchesTheExeFromUpdateAndRestartsIntoIt()
         Dim lsExe = Path.Combine(Evralin.App.Path, Evralin.App.EXEName & ".exe")

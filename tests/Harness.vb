@@ -29,6 +29,11 @@ Public Module Harness
         Return If(File.Exists(StubLog), File.ReadAllText(StubLog), "")
     End Function
 
+    ''' <summary>The stand-ins' calls in order of their text (programs started together finish in any order).</summary>
+    Public Function StubLines() As IEnumerable(Of String)
+        Return File.ReadAllLines(StubLog).OrderBy(Function(s) s, StringComparer.Ordinal)
+    End Function
+
     ''' <summary>The text of every message box shown while poAction ran.</summary>
     Public Function Answering(ByVal poAction As Action, Optional ByVal psButton As String = "OK", Optional ByVal poDialog As Action(Of Form) = Nothing) As List(Of String)
         Dim loMessages As New List(Of String)
