@@ -44,6 +44,15 @@ Public Class CommandTests
         Assert.Contains("cmd /k telnet 127.0.0.1 1", StubCalls())
     End Sub
 
+    ''' <summary>The script goes to C:\FTP.TXT, and drive C: isn't there: the error is reported, no ftp runs.</summary>
+    <Fact>
+    Public Sub FtpScriptThatCantBeWrittenIsReported()
+        moForm.txtFTP.Text = "127.0.0.1"
+        Assert.Contains("cmdFTPTest_Click", Assert.Single(Click(moForm.cmdFTPTestCMD)))
+        Threading.Thread.Sleep(500)
+        Assert.Equal("", StubCalls())
+    End Sub
+
     <Fact>
     Public Sub SystemToolsOpen()
         Assert.Empty(Click(moForm.cmdMSconfig))
