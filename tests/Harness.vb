@@ -91,16 +91,22 @@ Public Module Harness
                End Sub
     End Function
 
-    ''' <summary>A dialog of this program: its text box (if any) gets psText, then psButton is clicked.</summary>
+    ''' <summary>A dialog's answer: its text box (if any) gets psText, then the button named or captioned psButton is clicked.</summary>
     Public Function Answer(ByVal psText As String, ByVal psButton As String) As Action(Of Form)
         Return Sub(loForm)
-                   For Each loBox In loForm.Controls.OfType(Of TextBox)()
+                   Dim loAll As New List(Of Control)({loForm})
+                   Dim i = 0
+                   Do While i < loAll.Count
+                       loAll.AddRange(loAll(i).Controls.Cast(Of Control))
+                       i += 1
+                   Loop
+                   For Each loBox In loAll.OfType(Of TextBox)()
                        loBox.Text = psText
                    Next
-                   For Each loList In loForm.Controls.OfType(Of ListBox)()
+                   For Each loList In loAll.OfType(Of ListBox)()
                        loList.SelectedItem = psText
                    Next
-                   loForm.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of Button)()).First(Function(b) b.Name = psButton).PerformClick()
+                   loAll.OfType(Of Button)().First(Function(b) b.Name = psButton Or b.Text = psButton).PerformClick()
                End Sub
     End Function
 

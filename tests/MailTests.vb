@@ -78,6 +78,12 @@ Public Class MailTests
     End Sub
 
     <Fact>
+    Public Sub SenderAccountIsTypedInTheInputBox()
+        Assert.Empty(Click(moForm.cmdSetSMTP, poDialog:=Answer("pos@mail.example", "OK")))
+        Assert.Equal("pos@mail.example", moForm.txtSMTPLogin.Text)
+    End Sub
+
+    <Fact>
     Public Sub WithNoServerTheMailFails()
         putIni(gINIFile, "SMTP", "Port", "2526")
         Assert.Equal({"SendSMTP Fail!"}, Click(moForm.cmdTestMail))
