@@ -21,7 +21,7 @@ Partial Public Class fmMain
         txtP0.AppendText(_T("主機名稱") & ":" & lsName & vbCrLf)
         txtP0.AppendText("IP:" & lsIP & vbCrLf)
         txtP0.AppendText("MAC:" & getMacAddress() & vbCrLf)
-        If lsIP <> "" Then msIPHead = LeftFS(lsIP, InStrRev(lsIP, ".") - 1)
+        msIPHead = LeftFS(lsIP, InStrRev(lsIP, ".") - 1)
 
 EX:
         On Error Resume Next
