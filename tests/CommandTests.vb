@@ -2,13 +2,7 @@ Option Compare Text
 
 ''' <summary>CMD指令 and the programs that 系統檢查 hands over to (their stand-ins record the call).</summary>
 Public Class CommandTests
-    Implements IDisposable
-
-    Private ReadOnly moForm As fmMain = StartMain()
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        moForm.Close()
-    End Sub
+    Inherits OnMainForm
 
     <Fact>
     Public Sub AChosenCommandRunsThroughCmdIntoTheOutput()

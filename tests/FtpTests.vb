@@ -2,18 +2,13 @@ Option Compare Text
 
 ''' <summary>總部FTP測試 and 自我更新 against a real FTP server on this machine.</summary>
 Public Class FtpTests
-    Implements IClassFixture(Of FtpServer), IDisposable
+    Inherits OnMainForm
+    Implements IClassFixture(Of FtpServer)
 
     Private ReadOnly moServer As FtpServer
-    Private ReadOnly moForm As fmMain
 
     Public Sub New(ByVal poServer As FtpServer)
         moServer = poServer
-        moForm = StartMain()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        moForm.Close()
     End Sub
 
     <Fact>

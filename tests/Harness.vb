@@ -136,3 +136,15 @@ Public Module Harness
     End Function
 
 End Module
+
+''' <summary>A test class whose every test gets a new fmMain, closed after it.</summary>
+Public MustInherit Class OnMainForm
+    Implements IDisposable
+
+    Protected ReadOnly moForm As fmMain = StartMain()
+
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        moForm.Close()
+    End Sub
+
+End Class

@@ -4,13 +4,7 @@ Imports Microsoft.Win32
 
 ''' <summary>POS主機安裝檢查: this machine, its .NET, and the POS folders, files and services it lacks.</summary>
 Public Class InstallCheckTests
-    Implements IDisposable
-
-    Private ReadOnly moForm As fmMain = StartMain()
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        moForm.Close()
-    End Sub
+    Inherits OnMainForm
 
     <Fact>
     Public Sub InstallCheckShowsHostDotNetAndTheMissingKitchenPrintService()

@@ -6,16 +6,10 @@ Imports System.Text
 
 ''' <summary>其它測試: the test mail, to an SMTP server of the test's own on 127.0.0.1.</summary>
 Public Class MailTests
-    Implements IDisposable
-
-    Private ReadOnly moForm As fmMain = StartMain()
+    Inherits OnMainForm
 
     Public Sub New()
         putIni(gINIFile, "SMTP", "Server", "127.0.0.1")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        moForm.Close()
     End Sub
 
     ''' <summary>Takes one SMTP session on 127.0.0.1:2525: the login user and the message come back.</summary>

@@ -4,17 +4,12 @@ Imports System.Text
 
 ''' <summary>出單測試: what each button delivers to a printer on 127.0.0.1:9100, and the ESC/POS builders.</summary>
 Public Class PrintTests
-    Implements IDisposable
+    Inherits OnMainForm
 
-    Private ReadOnly moForm As fmMain = StartMain()
     Private Shared ReadOnly Big5 As Encoding = Encoding.GetEncoding(950)
 
     Public Sub New()
         moForm.cboPrinter.Text = "127.0.0.1"
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        moForm.Close()
     End Sub
 
     ''' <summary>Where poPart stands in poAll, -1 when it doesn't.</summary>

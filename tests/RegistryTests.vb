@@ -2,13 +2,7 @@ Option Compare Text
 
 ''' <summary>本機登錄: the VB settings listed, saved to Reg_computer.TXT and restored from it.</summary>
 Public Class RegistryTests
-    Implements IDisposable
-
-    Private ReadOnly moForm As fmMain = StartMain()
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        moForm.Close()
-    End Sub
+    Inherits OnMainForm
 
     <Fact>
     Public Sub SettingsAreListedAsAppSectionKeyValueLinesWithoutIdKit()

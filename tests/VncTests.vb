@@ -2,18 +2,17 @@ Option Compare Text
 
 ''' <summary>客服連線: the keypad, the IDs and the UltraVNC programs (stand-ins under App.Path\VNCP).</summary>
 Public Class VncTests
-    Implements IDisposable
+    Inherits OnMainForm
 
-    Private ReadOnly moForm As fmMain = StartMain()
     Private ReadOnly msIDFile As String = Path.Combine(Evralin.App.Path, "ID.txt")
 
     Public Sub New()
         moForm.txtRepeater.Text = "127.0.0.1"
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         KillProcessFS("winvnc")
-        moForm.Close()
+        MyBase.Dispose()
     End Sub
 
     <Fact>
