@@ -33,9 +33,7 @@ Public Class CommandTests
         moForm.txtPort.Text = "1"
         Assert.Empty(Click(moForm.cmdCMD))
         Assert.Empty(Click(moForm.cmdTelnet))
-        Threading.Thread.Sleep(500)
-        Assert.Contains("cmd /k echo 1", StubCalls())
-        Assert.Contains("cmd /k telnet 127.0.0.1 1", StubCalls())
+        Assert.Equal({"cmd /k echo 1", "cmd /k telnet 127.0.0.1 1"}, StubLines(2))
     End Sub
 
     ''' <summary>The script goes to C:\FTP.TXT, and drive C: isn't there: the error is reported, no ftp runs.</summary>
@@ -52,8 +50,7 @@ Public Class CommandTests
         Assert.Empty(Click(moForm.cmdMSconfig))
         Assert.Empty(Click(moForm.cmdGPedit))
         Assert.Empty(Click(moForm.cmdControl))
-        Threading.Thread.Sleep(500)
-        Assert.Equal({"Control.exe ", "gpedit.msc ", "msconfig "}, StubLines())
+        Assert.Equal({"Control.exe ", "gpedit.msc ", "msconfig "}, StubLines(3))
     End Sub
 
     <Fact>
@@ -64,8 +61,7 @@ Public Class CommandTests
         Assert.Empty(Click(moForm.cmdINIFile, poDialog:=ChooseFile(lsFile)))
         moForm.cboLog.SelectedIndex = 0
         Assert.Empty(DoubleClick(moForm.lblDate))
-        Threading.Thread.Sleep(500)
-        Assert.Equal({"notepad " & lsFile, "notepad " & lsFile, "notepad " & CStr(moForm.cboLog.Items(0)), "notepad " & gLOGFile}.OrderBy(Function(s) s, StringComparer.Ordinal), StubLines())
+        Assert.Equal({"notepad " & lsFile, "notepad " & lsFile, "notepad " & CStr(moForm.cboLog.Items(0)), "notepad " & gLOGFile}.OrderBy(Function(s) s, StringComparer.Ordinal), StubLines(4))
     End Sub
 
     <Fact>

@@ -29,8 +29,15 @@ Public Module Harness
         Return If(File.Exists(StubLog), File.ReadAllText(StubLog), "")
     End Function
 
-    ''' <summary>The stand-ins' calls in order of their text (programs started together finish in any order).</summary>
-    Public Function StubLines() As IEnumerable(Of String)
+    ''' <summary>
+    ''' The stand-ins' calls in order of their text (programs started together finish in any order),
+    ''' once pnCount have come or five seconds have gone.
+    ''' </summary>
+    Public Function StubLines(ByVal pnCount As Integer) As IEnumerable(Of String)
+        Dim ldEnd = Now.AddSeconds(5)
+        Do While StubCalls().Count(Function(c) c = vbLf) < pnCount And Now < ldEnd
+            Threading.Thread.Sleep(50)
+        Loop
         Return File.ReadAllLines(StubLog).OrderBy(Function(s) s, StringComparer.Ordinal)
     End Function
 
