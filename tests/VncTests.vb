@@ -43,21 +43,25 @@ Public Class VncTests
 
     <Fact>
     Public Sub CustomerConnectSavesANewIdAndStartsTheViewerThroughTheRepeater()
-        File.WriteAllLines(msIDFile, {"1234,..."})
+        ' The build's ID.txt: without it the click would end in endless error messages.
+        Assert.True(File.Exists(msIDFile))
+        Dim lsBefore = File.ReadAllLines(msIDFile)
         moForm.txtVNC_ID.Text = "12"
         Assert.Empty(Click(moForm.cmdConnectCust))
-        Assert.Equal({"1234,...", "12,..."}, File.ReadAllLines(msIDFile))
+        Assert.Equal(lsBefore.Union({"12,..."}), File.ReadAllLines(msIDFile))
         Assert.Equal("vncviewer -proxy 127.0.0.1:5900 ID:12 -autoacceptincoming" & vbLf, StubCalls())
     End Sub
 
     <Fact>
     Public Sub SelectPutsTheChosenSavedIdInTheBoxAndCancelKeepsIt()
+        Dim lbBuilt = File.ReadAllBytes(msIDFile)
         File.WriteAllLines(msIDFile, {"111,...", "222,..."})
         moForm.txtVNC_ID.Text = "9"
         Assert.Empty(Click(moForm.cmdSelect, poDialog:=Answer("222", "cmdOK")))
         Assert.Equal("222", moForm.txtVNC_ID.Text)
         Assert.Empty(Click(moForm.cmdSelect, poDialog:=Answer("111", "cmdCancel")))
         Assert.Equal("222", moForm.txtVNC_ID.Text)
+        File.WriteAllBytes(msIDFile, lbBuilt)
     End Sub
 
     <Fact>
