@@ -69,8 +69,8 @@ Public Module EPSON_TM
         phOutput = IntPtr.Zero
     End Sub
 
-    Private Function Dots(ByVal pnMM As Double) As Integer
-        Return CInt(pnMM * DOTS_PER_MM)
+    Private Function Dots(ByVal pnMM As Double, Optional ByVal pnDotsPerMM As Double = DOTS_PER_MM) As Integer
+        Return CInt(pnMM * pnDotsPerMM)
     End Function
 
     ''' <summary>A command followed by a two-byte little-endian number.</summary>
@@ -121,9 +121,9 @@ Public Module EPSON_TM
         Return loCmd.ToArray()
     End Function
 
-    ''' <summary>Page-mode position: GS $ (vertical) and ESC $ (horizontal), in mm.</summary>
-    Private Function Locate(ByVal pnY As Double, ByVal pnX As Double) As Byte()
-        Return WithWord({&H1D, &H24}, Dots(pnY)).Concat(WithWord({&H1B, &H24}, Dots(pnX))).ToArray()
+    ''' <summary>Page-mode position: GS $ (vertical) and ESC $ (horizontal), in mm of pnDotsPerMM dots.</summary>
+    Private Function Locate(ByVal pnY As Double, ByVal pnX As Double, Optional ByVal pnDotsPerMM As Double = DOTS_PER_MM) As Byte()
+        Return WithWord({&H1D, &H24}, Dots(pnY, pnDotsPerMM)).Concat(WithWord({&H1B, &H24}, Dots(pnX, pnDotsPerMM))).ToArray()
     End Function
 
     Public Function ESC_Locate_Bar_CMD(ByVal pnY As Double, ByVal pnX As Double) As Byte()
@@ -152,9 +152,7 @@ Public Module EPSON_TM
     ''' of pnDotsPerMM dots, scaled pnScaleX by pnScaleY: GS ( L fn 69.
     ''' </summary>
     Public Function Print_NV_Data(ByVal pnY As Double, ByVal pnX As Double, ByVal pnKC1 As Integer, ByVal pnKC2 As Integer, ByVal pnScaleX As Integer, ByVal pnScaleY As Integer, ByVal pnBaseY As Double, ByVal pnBaseX As Double, ByVal pnDotsPerMM As Double) As Byte()
-        Dim loCmd As New List(Of Byte)
-        loCmd.AddRange(WithWord({&H1D, &H24}, CInt((pnBaseY + pnY) * pnDotsPerMM)))
-        loCmd.AddRange(WithWord({&H1B, &H24}, CInt((pnBaseX + pnX) * pnDotsPerMM)))
+        Dim loCmd As New List(Of Byte)(Locate(pnBaseY + pnY, pnBaseX + pnX, pnDotsPerMM))
         loCmd.AddRange({&H1D, &H28, &H4C, 6, 0, &H30, &H45, CByte(pnKC1), CByte(pnKC2), CByte(pnScaleX), CByte(pnScaleY)})
         Return loCmd.ToArray()
     End Function
