@@ -61,11 +61,11 @@ Public Module bmBase
     End Sub
 
     ''' <summary>
-    ''' The value of psKey in [psSection] of a Windows INI file, "" when absent. Names are matched
-    ''' without regard to case (Option Compare Text).
+    ''' The value of psKey in [psSection] of a Windows INI file, psDefault when absent. Names are
+    ''' matched without regard to case (Option Compare Text).
     ''' </summary>
-    Public Function getIni(ByVal psFile As String, ByVal psSection As String, ByVal psKey As String) As String
-        If Not FileExists(psFile) Then Return ""
+    Public Function getIni(ByVal psFile As String, ByVal psSection As String, ByVal psKey As String, Optional ByVal psDefault As String = "") As String
+        If Not FileExists(psFile) Then Return psDefault
         Dim lbIn As Boolean = False
         For Each lsLine As String In File.ReadAllLines(psFile, Encoding.Default)
             Dim lsTrim As String = Trim(lsLine)
@@ -75,7 +75,7 @@ Public Module bmBase
                 If Trim(Left(lsTrim, InStr(lsTrim, "=") - 1)) = psKey Then Return Trim(Mid(lsTrim, InStr(lsTrim, "=") + 1))
             End If
         Next
-        Return ""
+        Return psDefault
     End Function
 
     ''' <summary>

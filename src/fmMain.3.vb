@@ -44,10 +44,10 @@ Partial Public Class fmMain
       lsMsg = _T("          名稱") & ":" & lsTmp
       txtP0.AppendText(lsMsg)
 
-      ' If no printer key exists under this name, OpenSubKey returns Nothing. GetValue then
-      ' raises, which jumps to EH and ends the report at this point.
+      ' If no printer key exists under this name, OpenSubKey returns Nothing and the port is
+      ' shown empty.
       objRegistry = Registry.LocalMachine.OpenSubKey("SYSTEM\\CurrentControlSet\\Control\\Print\\Printers\" & lsTmp, False)
-      lsTmp = objRegistry.GetValue("Port")
+      lsTmp = objRegistry?.GetValue("Port")
 
       lsMsg = _T(", 連接埠") & ":" & lsTmp
       txtP0.AppendText(lsMsg)
@@ -70,7 +70,7 @@ Partial Public Class fmMain
       lsMsg = _T("          名稱") & ":" & lsTmp
       txtP0.AppendText(lsMsg)
       objRegistry = Registry.LocalMachine.OpenSubKey("SYSTEM\\CurrentControlSet\\Control\\Print\\Printers\" & lsTmp, False)
-      lsTmp = objRegistry.GetValue("Port")
+      lsTmp = objRegistry?.GetValue("Port")
 
       lsMsg = _T(", 連接埠") & ":" & lsTmp
       txtP0.AppendText(lsMsg)
@@ -93,7 +93,7 @@ Partial Public Class fmMain
       lsMsg = _T("            名稱") & ":" & lsTmp
       txtP0.AppendText(lsMsg)
       objRegistry = Registry.LocalMachine.OpenSubKey("SYSTEM\\CurrentControlSet\\Control\\Print\\Printers\" & lsTmp, False)
-      lsTmp = objRegistry.GetValue("Port")
+      lsTmp = objRegistry?.GetValue("Port")
 
       lsMsg = _T(", 連接埠") & ":" & lsTmp
       txtP0.AppendText(lsMsg)
@@ -116,7 +116,7 @@ Partial Public Class fmMain
       lsMsg = _T("            名稱") & ":" & lsTmp
       txtP0.AppendText(lsMsg)
       objRegistry = Registry.LocalMachine.OpenSubKey("SYSTEM\\CurrentControlSet\\Control\\Print\\Printers\" & lsTmp, False)
-      lsTmp = objRegistry.GetValue("Port")
+      lsTmp = objRegistry?.GetValue("Port")
 
       lsMsg = _T(", 連接埠") & ":" & lsTmp
       txtP0.AppendText(lsMsg)
@@ -150,7 +150,7 @@ Partial Public Class fmMain
       lsMsg = _T("菜口印表機名稱") & ":" & lsTmp
       txtP0.AppendText(lsMsg)
       objRegistry = Registry.LocalMachine.OpenSubKey("SYSTEM\\CurrentControlSet\\Control\\Print\\Printers\" & lsTmp, False)
-      lsTmp = objRegistry.GetValue("Port")
+      lsTmp = objRegistry?.GetValue("Port")
 
       lsMsg = _T(", 連接埠") & ":" & lsTmp
       txtP0.AppendText(lsMsg)
@@ -167,16 +167,16 @@ Partial Public Class fmMain
       lsMsg = _T("第2台菜口印表機名稱") & ":" & lsTmp
       txtP0.AppendText(lsMsg)
       objRegistry = Registry.LocalMachine.OpenSubKey("SYSTEM\\CurrentControlSet\\Control\\Print\\Printers\" & lsTmp, False)
-      lsTmp = objRegistry.GetValue("Port")
+      lsTmp = objRegistry?.GetValue("Port")
 
       lsMsg = _T(", 連接埠") & ":" & lsTmp
       txtP0.AppendText(lsMsg)
       txtP0.AppendText(vbCrLf)
     End If
     txtP0.AppendText(vbCrLf)
+    lsTmp = GetSetting("BK3", "WS", "DrawerPort", "")
     If lsTmp = "" Then
     Else
-      lsTmp = GetSetting("BK3", "WS", "DrawerPort", "")
       lsMsg = _T("本機錢箱連接埠") & ":" & lsTmp
       txtP0.AppendText(lsMsg)
       txtP0.AppendText(vbCrLf)
@@ -205,7 +205,7 @@ Partial Public Class fmMain
       lsMsg = _T("點券印表機名稱") & ":" & lsTmp
       txtP0.AppendText(lsMsg)
       objRegistry = Registry.LocalMachine.OpenSubKey("SYSTEM\\CurrentControlSet\\Control\\Print\\Printers\" & lsTmp, False)
-      lsTmp = objRegistry.GetValue("Port")
+      lsTmp = objRegistry?.GetValue("Port")
 
       lsMsg = _T(", 連接埠") & ":" & lsTmp
       txtP0.AppendText(lsMsg)
@@ -428,8 +428,11 @@ EH:
           txtP4.AppendText(vbCrLf)
           lsAll = lsAll & lsTmp & vbCrLf
         Next cmpValue
+        rtTail.Close()
       Next cMpSub
+      rtSub.Close()
     Next cmpT32
+    rtKey.Close()
 
     ' The file is named Reg_<computer name>.TXT and overwrites any earlier file. Encoding.Default
     ' is the ANSI code page. cmdLoadReg reads with the same encoding, so text round-trips on the
@@ -477,7 +480,7 @@ EH:
     Dim objReader As New StreamReader(lsFileName, System.Text.Encoding.Default)
     Do While objReader.Peek() <> -1
       thisLine = objReader.ReadLine()
-      lsLine = Split(thisLine, ",")
+      lsLine = Split(thisLine, ",", 4)
       ' The blank line left by WriteLine after the text box's trailing newline splits into one
       ' field and is skipped here.
       If lsLine.Length < 3 Then Continue Do
@@ -500,6 +503,7 @@ EH:
 
 EX:
     On Error Resume Next
+    objReader.Close()
     Exit Sub
 EH:
     Call ErrorProc("cmdLoadReg_Click")
@@ -680,6 +684,7 @@ EH:
     End If
 EX:
     On Error Resume Next
+    FTP.Close()
     FTP = Nothing
     Exit Sub
 EH:

@@ -15,7 +15,7 @@ Partial Public Class fmMain
         Dim ConStr As String
         Dim strTmp = ""
         Dim Line = "============================================================="
-        Const xSQLSAPW = "YOUR_SA_PASSWORD"
+        Dim xSQLSAPW = getIni(gINIFile, "SQL", "saPassword", "YOUR_SA_PASSWORD")
 
         txtP1.Text = ""
 
@@ -76,7 +76,7 @@ Partial Public Class fmMain
         txtP1.AppendText(strMsg)
         txtP1.AppendText(ControlChars.NewLine)
 
-        ConStr = "Server=" & Environment.MachineName & ";Database=BK35MENU;User Id=idsa;Password=YOUR_IDSA_PASSWORD;"
+        ConStr = "Server=" & Environment.MachineName & ";Database=BK35MENU;User Id=idsa;Password=" & getIni(gINIFile, "SQL", "idsaPassword", "YOUR_IDSA_PASSWORD") & ";"
         If TestSQLConn(ConStr) Then
             strMsg = "  *BK35MENU" & _T("權限數據庫連線測試OK", "") & ""
         Else
@@ -85,7 +85,7 @@ Partial Public Class fmMain
         txtP1.AppendText(strMsg)
         txtP1.AppendText(ControlChars.NewLine)
 
-        ConStr = "Server=" & Environment.MachineName & ";Database=BKSQL;User Id=idsa;Password=YOUR_IDSA_PASSWORD;"
+        ConStr = "Server=" & Environment.MachineName & ";Database=BKSQL;User Id=idsa;Password=" & getIni(gINIFile, "SQL", "idsaPassword", "YOUR_IDSA_PASSWORD") & ";"
         If TestSQLConn(ConStr) Then
             strMsg = "  *BKSQL" & _T("交易數據庫連線測試OK", "") & ""
         Else
@@ -231,7 +231,7 @@ ErrorHandler:
         txtP1.AppendText("=============================================================")
         txtP1.AppendText(ControlChars.NewLine)
 
-        ftp1 = New FitsFTP("127.0.0.1", "store", "YOUR_FTP_PASSWORD", "", "")
+        ftp1 = New FitsFTP("127.0.0.1", "store", getIni(gINIFile, "FTP", "storePassword", "YOUR_FTP_PASSWORD"), "", "")
         If Not ftp1.Open() Then
             str = _T("本機FTP登入測試失敗", "")
             txtP1.AppendText(str)
@@ -247,6 +247,7 @@ ErrorHandler:
 
         If Not ftp1.ChDir("/menudata") Then
             MsgBox("menudata Error")
+            ftp1.Close()
             Exit Sub
         End If
 
@@ -254,6 +255,7 @@ ErrorHandler:
         ' Only *.jpg names are listed, so other file types in the folder are not in either total.
         If Not ftp1.ListFile("*.jpg", list1, "") Then
             MsgBox("list menudata Error")
+            ftp1.Close()
             Exit Sub
         End If
 
@@ -275,12 +277,14 @@ ErrorHandler:
 
         If Not ftp1.ChDir("/showdata") Then
             MsgBox("showdata Error")
+            ftp1.Close()
             Exit Sub
         End If
 
         list2 = New List(Of String)
         If Not ftp1.ListFile("*.jpg", list2, "") Then
             MsgBox("list showdata Error")
+            ftp1.Close()
             Exit Sub
         End If
         str = _T("展示圖檔總數:", "") & list2.Count
@@ -327,7 +331,7 @@ ErrorHandler:
 
         txtP1.Text = ""
 
-        ConStr = "Provider=SQLOLEDB.1;Persist Security Info=False;User ID=idsa;Password=YOUR_IDSA_PASSWORD;Initial Catalog=BK35MENU;"
+        ConStr = "Provider=SQLOLEDB.1;Persist Security Info=False;User ID=idsa;Password=" & getIni(gINIFile, "SQL", "idsaPassword", "YOUR_IDSA_PASSWORD") & ";Initial Catalog=BK35MENU;"
         ConStr = ConStr & "Data Source=" & Environment.MachineName
         ' Data link files are read as Unicode text, hence Encoding.Unicode. The "[oledb]" header
         ' and the comment line come before the init string. Append is False, so each run
@@ -343,7 +347,7 @@ ErrorHandler:
         ' BKSQL.udl is written only after this call returns.
         ShellAndWait(sFile, AppWinStyle.NormalFocus, 0)
 
-        ConStr = "Provider=SQLOLEDB.1;Persist Security Info=False;User ID=idsa;Password=YOUR_IDSA_PASSWORD;Initial Catalog=BKSQL;"
+        ConStr = "Provider=SQLOLEDB.1;Persist Security Info=False;User ID=idsa;Password=" & getIni(gINIFile, "SQL", "idsaPassword", "YOUR_IDSA_PASSWORD") & ";Initial Catalog=BKSQL;"
         ConStr = ConStr & "Data Source=" & Environment.MachineName
         Using writer2 As StreamWriter = New StreamWriter(App.Path & "\BKSQL.udl", False, System.Text.Encoding.Unicode)
             writer2.WriteLine("[oledb]")
@@ -406,12 +410,15 @@ ErrorHandler:
                         txtP4.AppendText(ControlChars.NewLine)
                         strTotalStr = strTotalStr & sTmp & ControlChars.NewLine
                     Next
+                    SubKey2.Close()
                 Next
+                SubKey1.Close()
             End If
         Next
 
 ExitHandler:
         On Error Resume Next
+        BaseKey.Close()
         Exit Sub
 ErrorHandler:
         ErrorProc("cmdViewReg_Click")
@@ -828,7 +835,7 @@ ErrorHandler:
 
         myfile = App.Path & "\ID.txt"
         mid = txtVNC_ID.Text & ","
-        oReader = New StreamReader(myfile, System.Text.Encoding.Default)
+        oReader = New StreamReader(New FileStream(myfile, FileMode.OpenOrCreate), System.Text.Encoding.Default)
         Do While oReader.EndOfStream <> True
             TList = oReader.ReadLine
 

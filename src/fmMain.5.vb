@@ -291,6 +291,7 @@ ErrHandler:
         objRegKeyPrinters = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Control\Print\Printers\")
         cboPrinter.Items.Clear()
         Arr = objRegKeyPrinters.GetSubKeyNames()
+        objRegKeyPrinters.Close()
 
         For Each lsPrinter In Arr   ' 走訪所有Key 
             cboPrinter.Items.Add(lsPrinter)
@@ -428,7 +429,7 @@ ErrHandler:
         Dim lsQrCode2 As String
 
         lsInfo = ""
-        lsPrinter = cboPrinter.Text
+        lsPrinter = psPrinter
         If Not EP_Open(lsPrinter, hOutput, 9600, 0) Then
             lsTemp = _T("無法開啟", "") & ":" & lsPrinter
             MsgBox(lsTemp)

@@ -43,12 +43,12 @@ Public Class BasicTabTests
     End Sub
 
     <Fact>
-    Public Sub APrinterSettingWithNoPrinterInTheRegistryEndsTheReportWithAnError()
+    Public Sub APrinterSettingWithNoPrinterInTheRegistryShowsNoPortAndTheReportGoesOn()
         SaveSetting("BK3", "KP", "PrintCheck", "TM88")
         SaveSetting("BK3", "KP", "CPrinter", "NoSuchPrinter")
-        Dim loMessages = Click(moForm.cmdBK0001)
-        Assert.Contains("cmdBK0001_Click", Assert.Single(loMessages))
-        Assert.DoesNotContain("沒有設定點單印表機", moForm.txtP0.Text)
+        Assert.Empty(Click(moForm.cmdBK0001))
+        Assert.Contains("名稱:NoSuchPrinter, 連接埠:" & vbCrLf, moForm.txtP0.Text)
+        Assert.Contains("沒有設定點單印表機", moForm.txtP0.Text)
     End Sub
 
     <Fact>

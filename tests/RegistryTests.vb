@@ -18,7 +18,7 @@ Public Class RegistryTests
     Public Sub SavedSettingsAreRestoredAndSettingsMissingFromTheFileAreRemoved()
         Dim lsDir = NewTempDir()
         SaveSetting("BK35", "PARAM", "Server", "POS01")
-        SaveSetting("BK35", "PARAM", "Port", "9100")
+        SaveSetting("BK35", "PARAM", "Port", "9100,9101")
         Assert.Empty(Click(moForm.cmdSaveReg, poDialog:=ChooseFile(lsDir)))
         Dim lsFile = Path.Combine(lsDir, "Reg_" & Environment.MachineName & ".TXT")
         Assert.Contains("BK35,PARAM,Server,POS01", File.ReadAllLines(lsFile), StringComparer.OrdinalIgnoreCase)
@@ -28,7 +28,7 @@ Public Class RegistryTests
         moForm.txtP4.Clear()
         Assert.Empty(Click(moForm.cmdLoadReg, poDialog:=ChooseFile(lsFile)))
         Assert.Equal("POS01", GetSetting("BK35", "PARAM", "Server"))
-        Assert.Equal("9100", GetSetting("BK35", "PARAM", "Port"))
+        Assert.Equal("9100,9101", GetSetting("BK35", "PARAM", "Port"))
         Assert.Equal("", GetSetting("BK35", "PARAM", "Extra"))
         Assert.Contains("BK35,PARAM,Server,POS01" & vbCrLf, moForm.txtP4.Text, StringComparison.OrdinalIgnoreCase)
     End Sub

@@ -43,13 +43,18 @@ Public Class VncTests
 
     <Fact>
     Public Sub CustomerConnectSavesANewIdAndStartsTheViewerThroughTheRepeater()
-        ' The build's ID.txt: without it the click would end in endless error messages.
+        ' The build's ID.txt.
         Assert.True(File.Exists(msIDFile))
         Dim lsBefore = File.ReadAllLines(msIDFile)
         moForm.txtVNC_ID.Text = "12"
         Assert.Empty(Click(moForm.cmdConnectCust))
         Assert.Equal(lsBefore.Union({"12,..."}), File.ReadAllLines(msIDFile))
         Assert.Equal("vncviewer -proxy 127.0.0.1:5900 ID:12 -autoacceptincoming" & vbLf, StubCalls())
+        ' A deleted ID.txt is made again by the next connect.
+        File.Delete(msIDFile)
+        moForm.txtVNC_ID.Text = "34"
+        Assert.Empty(Click(moForm.cmdConnectCust))
+        Assert.Equal({"34,..."}, File.ReadAllLines(msIDFile))
     End Sub
 
     <Fact>
