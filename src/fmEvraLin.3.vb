@@ -69,7 +69,7 @@ ErrorHandler:
     Else
       rkTV = Registry.LocalMachine.OpenSubKey("Software\\TeamViewer")
     End If
-    lsTVID = Trim(rkTV.GetValue("ClientID"))
+    If rkTV IsNot Nothing Then lsTVID = Trim(rkTV.GetValue("ClientID"))
     If lsTVID = "" Then
       Dim sFile As String
       sFile = "C:\Users\Administrator\AppData\Roaming\TeamViewer\TeamViewer12_Logfile.log"
@@ -80,6 +80,7 @@ ErrorHandler:
     lsTVID = Trim(lsTVID)
 ExitHere:
     On Error Resume Next
+    rkTV.Close()
     Return lsTVID
 ErrorHandler:
     ErrorSave("getTeamViewerID", "")

@@ -63,7 +63,7 @@ ErrHandler:
             ' The port comes from the Port value of the Windows printer key named by the setting,
             ' not from the BK3 settings.
             Dim keyCheck As RegistryKey = Registry.LocalMachine.OpenSubKey("SYSTEM\\CurrentControlSet\\Control\\Print\\Printers\" & sValue, False)
-            sValue = CStr(keyCheck.GetValue("Port"))
+            sValue = CStr(keyCheck?.GetValue("Port"))
             sMsg = _T(", 連接埠", "") & ":" & sValue
             txtP0.AppendText(sMsg)
             txtP0.AppendText(vbCrLf)
@@ -82,7 +82,7 @@ ErrHandler:
             sMsg = _T("          名稱", "") & ":" & sValue
             txtP0.AppendText(sMsg)
             Dim keyOrder As RegistryKey = Registry.LocalMachine.OpenSubKey("SYSTEM\\CurrentControlSet\\Control\\Print\\Printers\" & sValue, False)
-            sValue = CStr(keyOrder.GetValue("Port"))
+            sValue = CStr(keyOrder?.GetValue("Port"))
             sMsg = _T(", 連接埠", "") & ":" & sValue
             txtP0.AppendText(sMsg)
             txtP0.AppendText(vbCrLf)
@@ -101,7 +101,7 @@ ErrHandler:
             sMsg = _T("            名稱", "") & ":" & sValue
             txtP0.AppendText(sMsg)
             Dim keyToGo As RegistryKey = Registry.LocalMachine.OpenSubKey("SYSTEM\\CurrentControlSet\\Control\\Print\\Printers\" & sValue, False)
-            sValue = CStr(keyToGo.GetValue("Port"))
+            sValue = CStr(keyToGo?.GetValue("Port"))
             sMsg = _T(", 連接埠", "") & ":" & sValue
             txtP0.AppendText(sMsg)
             txtP0.AppendText(vbCrLf)
@@ -120,7 +120,7 @@ ErrHandler:
             sMsg = _T("            名稱", "") & ":" & sValue
             txtP0.AppendText(sMsg)
             Dim keyPack As RegistryKey = Registry.LocalMachine.OpenSubKey("SYSTEM\\CurrentControlSet\\Control\\Print\\Printers\" & sValue, False)
-            sValue = CStr(keyPack.GetValue("Port"))
+            sValue = CStr(keyPack?.GetValue("Port"))
             sMsg = _T(", 連接埠", "") & ":" & sValue
             txtP0.AppendText(sMsg)
             txtP0.AppendText(vbCrLf)
@@ -150,7 +150,7 @@ ErrHandler:
             sMsg = _T("菜口印表機名稱", "") & ":" & sValue
             txtP0.AppendText(sMsg)
             Dim keyKitchen As RegistryKey = Registry.LocalMachine.OpenSubKey("SYSTEM\\CurrentControlSet\\Control\\Print\\Printers\" & sValue, False)
-            sValue = CStr(keyKitchen.GetValue("Port"))
+            sValue = CStr(keyKitchen?.GetValue("Port"))
             sMsg = _T(", 連接埠", "") & ":" & sValue
             txtP0.AppendText(sMsg)
             txtP0.AppendText(vbCrLf)
@@ -165,7 +165,7 @@ ErrHandler:
             sMsg = _T("第2台菜口印表機名稱", "") & ":" & sValue
             txtP0.AppendText(sMsg)
             Dim keyKitchen2 As RegistryKey = Registry.LocalMachine.OpenSubKey("SYSTEM\\CurrentControlSet\\Control\\Print\\Printers\" & sValue, False)
-            sValue = CStr(keyKitchen2.GetValue("Port"))
+            sValue = CStr(keyKitchen2?.GetValue("Port"))
             sMsg = _T(", 連接埠", "") & ":" & sValue
             txtP0.AppendText(sMsg)
             txtP0.AppendText(vbCrLf)
@@ -200,7 +200,7 @@ ErrHandler:
             sMsg = _T("點券印表機名稱", "") & ":" & sValue
             txtP0.AppendText(sMsg)
             Dim keyGT As RegistryKey = Registry.LocalMachine.OpenSubKey("SYSTEM\\CurrentControlSet\\Control\\Print\\Printers\" & sValue, False)
-            sValue = CStr(keyGT.GetValue("Port"))
+            sValue = CStr(keyGT?.GetValue("Port"))
             sMsg = _T(", 連接埠", "") & ":" & sValue
             txtP0.AppendText(sMsg)
             txtP0.AppendText(vbCrLf)
@@ -483,16 +483,19 @@ ErrHandler:
                     sNames = keySection.GetValueNames()
                     For Each sName In sNames
                         ' Rows are app,section,name,value joined with unquoted commas.
-                        ' cmdLoadReg_Click splits them on commas and saves only the fourth field,
-                        ' so a value that contains a comma comes back cut at its first comma.
+                        ' cmdLoadReg_Click splits them at the first three commas, so a value that
+                        ' contains a comma comes back whole.
                         sLine = CStr(sApp & "," & sSection & "," & sName & "," & keySection.GetValue(sName))
                         txtP4.AppendText(sLine)
                         txtP4.AppendText(vbCrLf)
                         sAll = sAll & sLine & vbCrLf
                     Next
+                    keySection.Close()
                 Next
+                keyApp.Close()
             End If
         Next
+        keyRoot.Close()
         ' False overwrites an existing export for this computer. The file uses the system ANSI
         ' code page, the same encoding cmdLoadReg_Click reads with. It is written from txtP4.Text,
         ' so it holds exactly the rows shown.
@@ -516,6 +519,7 @@ ErrHandler:
         Dim sItems() As String
         Dim sLine As String, sMsg As String
         Dim sFile As String = ""
+        Dim srReg As StreamReader
         OpenFileDialog1.InitialDirectory = System.Windows.Forms.Application.StartupPath
         OpenFileDialog1.Filter = "Reg files (*.txt)|*.txt|All files (*.*)|*.*"
         OpenFileDialog1.FilterIndex = 1
@@ -534,10 +538,10 @@ ErrHandler:
             DeleteSetting("BK35")
             DeleteSetting("BKSendBHQ")
             On Error GoTo ErrHandler
-            Dim srReg As New StreamReader(sFile, System.Text.Encoding.Default)
+            srReg = New StreamReader(sFile, System.Text.Encoding.Default)
             Do While srReg.Peek() <> -1
                 sLine = srReg.ReadLine()
-                sItems = Split(sLine, ",", -1, CompareMethod.Text)
+                sItems = Split(sLine, ",", 4, CompareMethod.Text)
                 If sItems.Length >= 3 Then
                     ' Rows whose app field is "SYS" are never restored.
                     If sItems(0) = "SYS" Then
@@ -559,6 +563,7 @@ ErrHandler:
 
 EndProc:
         On Error Resume Next
+        srReg.Close()
         Exit Sub
 
 ErrHandler:

@@ -119,7 +119,7 @@ Partial Public Class fmEvraLin
         End If
 L0:
         On Error Resume Next
-
+        oFTP.Close()
         oFTP = Nothing
 
         Return
@@ -309,7 +309,7 @@ L1:
             txtP1.AppendText(vbCrLf)
             ' Server set to the bare machine name targets the default SQL Server instance on this
             ' computer.
-            sCnt = "Server=" & System.Environment.MachineName & ";Database=master;" & "User Id=sa;" & "Password=<sa-password>;"
+            sCnt = "Server=" & System.Environment.MachineName & ";Database=master;" & "User Id=sa;" & "Password=" & getIni(App.Path & "\EvraLin.ini", "SQL", "saPassword", "<sa-password>") & ";"
 
             If TestSQLConn(sCnt) = True Then
                 s = "  *sa" & _T("帳號連線測試OK", "") & ""
@@ -324,7 +324,7 @@ L1:
         txtP1.AppendText(s)
         txtP1.AppendText(vbCrLf)
 
-        sCnt = "Server=" & System.Environment.MachineName & ";Database=BK35MENU;" & "User Id=idsa;" & "Password=<db-password>;"
+        sCnt = "Server=" & System.Environment.MachineName & ";Database=BK35MENU;" & "User Id=idsa;" & "Password=" & getIni(App.Path & "\EvraLin.ini", "SQL", "idsaPassword", "<db-password>") & ";"
 
         If TestSQLConn(sCnt) = True Then
             s = "  *BK35MENU" & _T("權限數據庫連線測試OK", "") & ""
@@ -334,7 +334,7 @@ L1:
         txtP1.AppendText(s)
         txtP1.AppendText(vbCrLf)
 
-        sCnt = "Server=" & System.Environment.MachineName & ";Database=BKSQL;" & "User Id=idsa;" & "Password=<db-password>;"
+        sCnt = "Server=" & System.Environment.MachineName & ";Database=BKSQL;" & "User Id=idsa;" & "Password=" & getIni(App.Path & "\EvraLin.ini", "SQL", "idsaPassword", "<db-password>") & ";"
 
         If TestSQLConn(sCnt) = True Then
             s = "  *BKSQL" & _T("交易數據庫連線測試OK", "") & ""
@@ -571,7 +571,7 @@ L1:
 
 L0:
         On Error Resume Next
-
+        oFTP.Close()
         Return
 L1:
         ErrorProc("cmdAMOCFTP_Click")
@@ -592,7 +592,7 @@ L1:
 
         txtP1.Text = ""
 
-        sConn = "Provider=SQLOLEDB.1;Persist Security Info=False;User ID=idsa;Password=<db-password>;" & "Initial Catalog=BK35MENU;"
+        sConn = "Provider=SQLOLEDB.1;Persist Security Info=False;User ID=idsa;Password=" & getIni(App.Path & "\EvraLin.ini", "SQL", "idsaPassword", "<db-password>") & ";" & "Initial Catalog=BK35MENU;"
         sConn = sConn & "Data Source=" + System.Environment.MachineName
 
         ' The data-link file is written as Unicode because OLE DB expects .udl files in that
@@ -609,7 +609,7 @@ L1:
         ' after the other.
         ShellAndWait(sUDLFile, 1, 0)
 
-        sConn = "Provider=SQLOLEDB.1;Persist Security Info=False;User ID=idsa;Password=<db-password>;" & "Initial Catalog=BKSQL;"
+        sConn = "Provider=SQLOLEDB.1;Persist Security Info=False;User ID=idsa;Password=" & getIni(App.Path & "\EvraLin.ini", "SQL", "idsaPassword", "<db-password>") & ";" & "Initial Catalog=BKSQL;"
         sConn = sConn & "Data Source=" + System.Environment.MachineName
 
         Using writer As New IO.StreamWriter(App.Path + "\BKSQL.udl", False, System.Text.Encoding.Unicode)
@@ -687,13 +687,15 @@ L1:
                         txtP4.AppendText(vbCrLf)
                         sList = sList & sMsg & vbCrLf
                     Next
+                    apKeyEntryVals.Close()
                 Next
+                apSubKeyDir.Close()
             End If
 
         Next
 L0:
         On Error Resume Next
-
+        pcReg.Close()
         Return
 L1:
         ErrorProc("cmdViewReg_Click")

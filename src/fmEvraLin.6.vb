@@ -144,7 +144,7 @@ ErrorHandler:
         sFileName = App.Path & "\ID.txt"
         idstr = txtCallOutID.Text & ","
         Dim List1 As New List(Of String)
-        Dim AsciiRead As StreamReader = New StreamReader(sFileName, System.Text.Encoding.Default)
+        Dim AsciiRead As StreamReader = New StreamReader(New FileStream(sFileName, FileMode.OpenOrCreate), System.Text.Encoding.Default)
         Do While Not AsciiRead.EndOfStream
             sLine = AsciiRead.ReadLine
             If idstr = LeftFS(sLine, idstr.Length) Then
@@ -525,6 +525,7 @@ ErrorHandler:
         cboPrinter.DroppedDown = True
 ExitPROC:
         On Error Resume Next
+        subKey.Close()
         Exit Sub
 ErrorHandler:
         ErrorProc("cmdPrtName_Click")

@@ -13,7 +13,7 @@ Partial Public Class fmEvraLin
         Dim lresult As Boolean
 
         On Error GoTo PROC_ERR
-        strPN = cboPrinter.Text
+        strPN = psPrinter
         lresult = EP_Open(strPN, pnH, 9600, 0)
         If Not lresult Then
             msg = _T("無法開啟", "") & ":" & strPN
@@ -83,6 +83,7 @@ PROC_ERR:
         If Not DirExists("C:\BK35\AP7") Then
             Dim sMsg As String = _T("本作業需在主機執行", "")
             MsgBox(sMsg)
+            GoTo EXIT_PROC
         End If
 
         UpdateAP7("AP03.EXE", "C:\BK35\AP7", "/")

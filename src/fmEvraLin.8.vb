@@ -110,7 +110,7 @@ errHand:
         If FitsDownload("/", lsFName, App.Path) = False Then
         Else
             lsPath = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
-            File.Copy(App.Path & "/" & lsFName, lsPath & "\" & lsFName)
+            File.Copy(App.Path & "/" & lsFName, lsPath & "\" & lsFName, True)
             Process.Start(lsPath & "/" & lsFName)
         End If
 goout:
@@ -215,7 +215,7 @@ errHand:
     Private Sub cmdHangUpUCard_Click(sender As Object, e As EventArgs) Handles cmdHangUpUCard.Click
         Dim liRes As Integer, lsMsg As String
         On Error GoTo errHand
-        If miConnection <> 0 Then
+        If miConnection <> IntPtr.Zero Then
             liRes = InternetHangUp(miConnection, 0)
             If liRes = 0 Then
                 lsMsg = _T("OK", "")
@@ -387,6 +387,7 @@ errHand:
 goout:
         On Error Resume Next
         loNetStream.Close()
+        loTCP.Close()
         sender.visible = True
         Exit Sub
 errHand:
@@ -606,6 +607,7 @@ errHand1:
         lsQRCMD = Chr(27) & "d" & Chr(1) : EP_Put(psPrinter, lhPort, lsQRCMD)
 goout:
         On Error Resume Next
+        EP_Close(psPrinter, lhPort)
         Exit Sub
 
 errHand:

@@ -77,8 +77,8 @@ Private Sub cmdSpoolerClear_Click(sender As Object, e As EventArgs) Handles cmdS
         MsgBox(Msg)
     End If
 
-    '刪除 c:\WINDOWS\system32Spool\EpsPosPrinters 中全部檔案
-    Dim Path As String = "C:\WINDOWS\system32Spool\EpsPosPrinters"
+    '刪除 c:\WINDOWS\system32\Spool\EpsPosPrinters 中全部檔案
+    Dim Path As String = "C:\WINDOWS\system32\Spool\EpsPosPrinters"
     If DirExists(Path) Then
         For Each foundFile As String In System.IO.Directory.GetFiles(Path, "*.*", System.IO.SearchOption.AllDirectories)
             System.IO.File.Delete(foundFile)
@@ -380,7 +380,7 @@ Private Sub procKeyValue(key As RegistryKey)
         strVal = key.GetValue(Name).ToString
 
         If Name.Contains("IPAddress") Then
-            Console.WriteLine("K/V: " & Name & "=>" & strVal)
+            txtP4.AppendText("K/V: " & Name & "=>" & strVal & vbCrLf)
         End If
 
     Next
@@ -402,7 +402,7 @@ Private Function parseKey(key As RegistryKey) As Boolean
     procKeyValue(key)
     For Each keyName In key.GetSubKeyNames
         If Not parseKey(key.OpenSubKey(keyName, True)) Then
-            Console.WriteLine("Error: " & keyName)
+            txtP4.AppendText("Error: " & keyName & vbCrLf)
         End If
 
     Next
@@ -411,6 +411,7 @@ Private Function parseKey(key As RegistryKey) As Boolean
 
 [Finally]:
     On Error Resume Next
+    key.Close()
     Return bMod
 
 ErrorHandler:

@@ -156,16 +156,16 @@ Partial Public Class fmEvraLin
 	''' <summary>
 	''' This holds the connection number that InternetDial writes through its ByRef argument.
 	''' InternetHangUp needs that same value, so it must survive unchanged from dialing until
-	''' hanging up. It is an Integer to match the 32-bit value the API writes.
+	''' hanging up. It is an IntPtr to match the pointer-sized value the API writes.
 	''' </summary>
-	Private miConnection As Integer
+	Private miConnection As IntPtr
 
 	''' <summary>
 	''' A Declare without Ansi, Unicode or Auto marshals strings as ANSI, so the connectoid name
 	''' passes through the system code page.
 	''' </summary>
-	Private Declare Function InternetDial Lib "wininet.dll" (ByVal hwndParent As IntPtr, ByVal lpszConnectoid As String, ByVal dwFlags As Integer, ByRef lpdwConnection As Integer, ByVal dwReserved As Integer) As Integer
-	Private Declare Function InternetHangUp Lib "wininet.dll" (ByVal dwConnection As Integer, ByVal dwReserved As Integer) As Integer
+	Private Declare Function InternetDial Lib "wininet.dll" (ByVal hwndParent As IntPtr, ByVal lpszConnectoid As String, ByVal dwFlags As Integer, ByRef lpdwConnection As IntPtr, ByVal dwReserved As Integer) As Integer
+	Private Declare Function InternetHangUp Lib "wininet.dll" (ByVal dwConnection As IntPtr, ByVal dwReserved As Integer) As Integer
 	Private Declare Function InternetAutodial Lib "wininet.dll" (ByVal dwFlags As Integer, ByVal dwReserved As Integer) As Integer
 	Private Declare Function InternetAutodialHangup Lib "wininet.dll" (ByVal dwReserved As Integer) As Integer
 
