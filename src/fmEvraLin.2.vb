@@ -1,4 +1,0 @@
-Partial Public Class fmEvraLin
-    Inherits System.Windows.Forms.Form
-
-End Class
