@@ -15,7 +15,6 @@ Partial Public Class fmMain
   Private Sub cmdBK0001_Click(sender As System.Object, e As System.EventArgs) Handles cmdBK0001.Click
     On Error GoTo EH
     Dim lsMsg As String = ""
-    Dim mgKey As RegistryKey
     Dim lsTmp As String
     Dim objRegistry As RegistryKey
 
@@ -282,14 +281,12 @@ EH:
 
   Private Sub cmdNet_Click(sender As System.Object, e As System.EventArgs) Handles cmdNet.Click
     On Error GoTo EH
-    Dim lgCmd As String
-    Dim lgIP As String
+    Dim lsOutput As String
     Dim lsTmp As String
     Dim lsLine() As String
     Dim lsSplit() As String
     Dim lsName As String
-    Dim lsIP As String
-    Dim i As Integer
+    Dim lsEntry As String
 
     ' The form is disabled and the cursor changed before "net view" blocks. DoEvents lets the
     ' cursor repaint first. EX restores both on the success and error paths alike.
@@ -297,17 +294,17 @@ EH:
     Me.Cursor = Cursors.WaitCursor
     Call DoEvents()
 
-    lgCmd = CmdRunRead("net view")
+    lsOutput = CmdRunRead("net view")
     txtP0.Clear()
-    lsLine = Split(lgCmd, vbCrLf)
+    lsLine = Split(lsOutput, vbCrLf)
     For Each lsTmp In lsLine
       ' Only lines starting with "\\" are machine entries. For "\\POS01   Counter", the first
       ' space-separated token is "\\POS01", and Mid from 3 gives "POS01".
       If Mid(lsTmp, 1, 2) = "\\" Then
         lsSplit = Split(lsTmp, " ")
         lsName = Mid(lsSplit(0), 3)
-        lsIP = FixLenLeft(lsName, 20) & "=>" & "IP:" & getIP(lsName)
-        txtP0.AppendText(lsIP)
+        lsEntry = FixLenLeft(lsName, 20) & "=>" & "IP:" & getIP(lsName)
+        txtP0.AppendText(lsEntry)
         txtP0.AppendText(vbCrLf)
       End If
     Next
@@ -326,8 +323,8 @@ EH:
   Private Sub cmdPrinter_Click(sender As System.Object, e As System.EventArgs) Handles cmdPrinter.Click
     On Error GoTo EH
     Dim lsKey() As String
-    Dim cSub As String
-    Dim cmpGroup As String
+    Dim lsLine As String
+    Dim lsPrinterKey As String
     Dim rtKey As RegistryKey
     Dim objRegistry As RegistryKey
 
@@ -335,16 +332,16 @@ EH:
     txtP0.Clear()
 
     lsKey = objRegistry.GetSubKeyNames()
-    For Each cmpGroup In lsKey
-      rtKey = objRegistry.OpenSubKey(cmpGroup)
-      cSub = rtKey.GetValue("Name")
-      txtP0.AppendText(cSub)
+    For Each lsPrinterKey In lsKey
+      rtKey = objRegistry.OpenSubKey(lsPrinterKey)
+      lsLine = rtKey.GetValue("Name")
+      txtP0.AppendText(lsLine)
       txtP0.AppendText(vbCrLf)
 
-      cSub = "  ==> " & _T("使用連接埠") & ":" & rtKey.GetValue("Port")
-      txtP0.AppendText(cSub)
+      lsLine = "  ==> " & _T("使用連接埠") & ":" & rtKey.GetValue("Port")
+      txtP0.AppendText(lsLine)
       txtP0.AppendText(vbCrLf)
-    Next cmpGroup
+    Next lsPrinterKey
 
 EX:
     On Error Resume Next
@@ -355,20 +352,20 @@ EH:
   End Sub
 
   Private Sub cmdRounter_Click(sender As System.Object, e As System.EventArgs) Handles cmdRounter.Click
-    Dim lsLin As String
-    lsLin = "http://" & msIPHead & ".1"
-    Process.Start(lsLin)
+    Dim lsUrl As String
+    lsUrl = "http://" & msIPHead & ".1"
+    Process.Start(lsUrl)
   End Sub
 
   Private Sub cmdDownload_Click(sender As System.Object, e As System.EventArgs) Handles cmdDownload.Click
     On Error Resume Next
-    Dim psUrl As String
+    Dim lsUrl As String
     If LLID = "GB" Then
-      psUrl = "http://203.0.113.10/download" & "/" & "GB"
+      lsUrl = "http://203.0.113.10/download" & "/" & "GB"
     Else
-      psUrl = "http://203.0.113.10/download"
+      lsUrl = "http://203.0.113.10/download"
     End If
-    Process.Start(psUrl)
+    Process.Start(lsUrl)
   End Sub
 
   Private Sub cmdCMD_Click(sender As System.Object, e As System.EventArgs) Handles cmdCMD.Click
@@ -384,55 +381,52 @@ EH:
   Private Sub cmdSaveReg_Click(sender As System.Object, e As System.EventArgs) Handles cmdSaveReg.Click
     On Error GoTo EH
     Dim lsDirFolder As String
-    Dim objReg As New FolderBrowserDialog
-    objReg.ShowNewFolderButton = True
-    If objReg.ShowDialog() = DialogResult.OK Then
-      lsDirFolder = objReg.SelectedPath()
+    Dim dlgFolder As New FolderBrowserDialog
+    dlgFolder.ShowNewFolderButton = True
+    If dlgFolder.ShowDialog() = DialogResult.OK Then
+      lsDirFolder = dlgFolder.SelectedPath()
     Else
       GoTo EX
     End If
 
-    Dim rtKey As RegistryKey
-    Dim rtSub As RegistryKey
-    Dim rtTail As RegistryKey
-    Dim pSubKey() As String
-    Dim pTailKey() As String
-    Dim pTailVal() As String
-    Dim cmpT32 As String
-    Dim cMpSub As String
-    Dim cSub As String
-    Dim cmpValue As String
+    Dim rtRoot As RegistryKey
+    Dim rtApp As RegistryKey
+    Dim rtSection As RegistryKey
+    Dim lsApps() As String
+    Dim lsSections() As String
+    Dim lsNames() As String
+    Dim lsApp As String
+    Dim lsSection As String
+    Dim lsName As String
     Dim lsTmp As String
 
     ' GetSetting and SaveSetting keep their values under HKCU\Software\VB and VBA Program
     ' Settings\<app>\<section>\<key>. This walks all three levels.
-    rtKey = Registry.CurrentUser.OpenSubKey("Software\VB and VBA Program Settings\", False)
+    rtRoot = Registry.CurrentUser.OpenSubKey("Software\VB and VBA Program Settings\", False)
 
     txtP4.Clear()
-    Dim lsAll As String = ""
-    pSubKey = rtKey.GetSubKeyNames()
-    For Each cmpT32 In pSubKey
+    lsApps = rtRoot.GetSubKeyNames()
+    For Each lsApp In lsApps
       ' Option Compare Text makes this and the other string comparisons in this file
       ' case-insensitive.
-      If cmpT32 = "ID_KIT" Then Continue For
-      rtSub = rtKey.OpenSubKey(cmpT32)
-      pTailKey = rtSub.GetSubKeyNames()
-      For Each cMpSub In pTailKey
-        rtTail = rtSub.OpenSubKey(cMpSub)
-        pTailVal = rtTail.GetValueNames()
-        For Each cmpValue In pTailVal
+      If lsApp = "ID_KIT" Then Continue For
+      rtApp = rtRoot.OpenSubKey(lsApp)
+      lsSections = rtApp.GetSubKeyNames()
+      For Each lsSection In lsSections
+        rtSection = rtApp.OpenSubKey(lsSection)
+        lsNames = rtSection.GetValueNames()
+        For Each lsName In lsNames
           ' Each value becomes one line "app,section,key,value", for example
           ' "BK3,SYS,POSID,<value>". cmdLoadReg splits this format back on commas.
-          lsTmp = cmpT32 & "," & cMpSub & "," & cmpValue & "," & rtTail.GetValue(cmpValue)
+          lsTmp = lsApp & "," & lsSection & "," & lsName & "," & rtSection.GetValue(lsName)
           txtP4.AppendText(lsTmp)
           txtP4.AppendText(vbCrLf)
-          lsAll = lsAll & lsTmp & vbCrLf
-        Next cmpValue
-        rtTail.Close()
-      Next cMpSub
-      rtSub.Close()
-    Next cmpT32
-    rtKey.Close()
+        Next lsName
+        rtSection.Close()
+      Next lsSection
+      rtApp.Close()
+    Next lsApp
+    rtRoot.Close()
 
     ' The file is named Reg_<computer name>.TXT and overwrites any earlier file. Encoding.Default
     ' is the ANSI code page. cmdLoadReg reads with the same encoding, so text round-trips on the
@@ -451,9 +445,7 @@ EH:
 
   Private Sub cmdLoadReg_Click(sender As System.Object, e As System.EventArgs) Handles cmdLoadReg.Click
     On Error GoTo EH
-    Dim lsLine() As String
-    Dim cLn As String
-    Dim lsTmp As String
+    Dim lsFields() As String
     Dim lsFileName As String = ""
     OpenFileDialog1.InitialDirectory = Application.StartupPath
 
@@ -480,23 +472,22 @@ EH:
     Dim objReader As New StreamReader(lsFileName, System.Text.Encoding.Default)
     Do While objReader.Peek() <> -1
       thisLine = objReader.ReadLine()
-      lsLine = Split(thisLine, ",", 4)
+      lsFields = Split(thisLine, ",", 4)
       ' The blank line left by WriteLine after the text box's trailing newline splits into one
       ' field and is skipped here.
-      If lsLine.Length < 3 Then Continue Do
+      If lsFields.Length < 3 Then Continue Do
       ' Lines whose first two fields are SYS and ID are never restored.
-      If lsLine(0) = "SYS" And lsLine(1) = "ID" Then
+      If lsFields(0) = "SYS" And lsFields(1) = "ID" Then
         Continue Do
       Else
         On Error Resume Next
         ' The single value is removed first, with errors ignored for when it doesn't exist.
         ' SaveSetting then writes the value from the file.
-        DeleteSetting(lsLine(0) & "", lsLine(1) & "", lsLine(2))
+        DeleteSetting(lsFields(0) & "", lsFields(1) & "", lsFields(2))
 
         On Error GoTo EH
-        SaveSetting(lsLine(0) & "", lsLine(1) & "", lsLine(2) & "", lsLine(3) & "")
-        lsTmp = thisLine
-        txtP4.AppendText(lsTmp)
+        SaveSetting(lsFields(0) & "", lsFields(1) & "", lsFields(2) & "", lsFields(3) & "")
+        txtP4.AppendText(thisLine)
         txtP4.AppendText(vbCrLf)
       End If
     Loop
@@ -537,13 +528,13 @@ EH:
 
   Private Sub cmdPOSserver_Click(sender As System.Object, e As System.EventArgs) Handles cmdPOSserver.Click
     On Error GoTo EH
-    Dim lsLin As String
+    Dim lsShare As String
     ' The button stays disabled while Process.Start opens the share, for example \\SERVER\BK35. EX
     ' re-enables it on both paths.
     cmdPOSserver.Enabled = False
     Call DoEvents()
-    lsLin = "\\" & txtPOSServer.Text & "\BK35"
-    Process.Start(lsLin)
+    lsShare = "\\" & txtPOSServer.Text & "\BK35"
+    Process.Start(lsShare)
 EX:
     On Error Resume Next
     cmdPOSserver.Enabled = True
@@ -596,36 +587,34 @@ EH:
   Private Sub cmdFTPPassive_Click(sender As System.Object, e As System.EventArgs) Handles cmdTestFTP.Click
     On Error GoTo EH
     Dim lsMsg As String = ""
-    Dim lsHost As String
     Dim lsUser As String
     Dim lsPwd As String
     Dim FTP As FitsFTP
-    Dim lsName As String
-    Dim lsTmp As String = ""
+    Dim lsHost As String
 
     ' Results go to txtP1, so the second tab is selected before anything is written.
     tabPage.SelectedIndex = 1
-    Dim pDrUP As String = ""
-    Dim pDrDW As String = ""
+    Dim lsUpDir As String = ""
+    Dim lsDownDir As String = ""
     ' The format is host,user,password[,upload dir[,download dir]]. For example, "host,u,p" leaves
     ' both dirs empty. A comma-separated entry with fewer than three fields fails at tSplit(2) and
     ' goes to EH.
     If InStr(txtFTP.Text, ",") > 0 Then
       Dim tSplit() As String = Split(txtFTP.Text, ",")
-      lsName = tSplit(0)
+      lsHost = tSplit(0)
       lsUser = tSplit(1)
       lsPwd = tSplit(2)
-      If UBound(tSplit) >= 3 Then pDrUP = tSplit(3)
-      If UBound(tSplit) >= 4 Then pDrDW = tSplit(4)
+      If UBound(tSplit) >= 3 Then lsUpDir = tSplit(3)
+      If UBound(tSplit) >= 4 Then lsDownDir = tSplit(4)
     Else
       ' A bare host name logs in as store/store with no folders.
-      lsName = txtFTP.Text
+      lsHost = txtFTP.Text
       lsUser = "store"
       lsPwd = "store"
-      pDrUP = ""
-      pDrDW = ""
+      lsUpDir = ""
+      lsDownDir = ""
     End If
-    FTP = New FitsFTP(lsName, lsUser, lsPwd, pDrUP, pDrDW)
+    FTP = New FitsFTP(lsHost, lsUser, lsPwd, lsUpDir, lsDownDir)
     ' A failed login is reported and ends the test. Nothing further is attempted on the
     ' connection.
     If FTP.Open = False Then
@@ -643,7 +632,7 @@ EH:
 
     ' Only this host takes the upload path in tagFansFTP. Every other host gets the StoreDD and
     ' Update folder checks.
-    If lsName = "203.0.113.20" Then
+    If lsHost = "203.0.113.20" Then
       tagFansFTP(FTP)
     Else
       ' A failed ChDir is reported, but the listing that follows still runs in whatever folder is
@@ -655,12 +644,12 @@ EH:
       End If
       txtP1.AppendText(lsMsg)
       txtP1.AppendText(vbCrLf)
-      Dim loLsFile As New List(Of String)
-      If FTP.ListFile("*", loLsFile, "") = False Then
+      Dim loStoreFiles As New List(Of String)
+      If FTP.ListFile("*", loStoreFiles, "") = False Then
         MsgBox("list files Error")
         GoTo EX
       End If
-      lsMsg = _T("檔案總數:") & CStr(loLsFile.Count)
+      lsMsg = _T("檔案總數:") & loStoreFiles.Count
       txtP1.AppendText(lsMsg)
       txtP1.AppendText(vbCrLf)
 
@@ -671,12 +660,12 @@ EH:
       End If
       txtP1.AppendText(lsMsg)
       txtP1.AppendText(vbCrLf)
-      Dim loList As New List(Of String)
-      If FTP.ListFile("*", loList, "") = False Then
+      Dim loUpdateFiles As New List(Of String)
+      If FTP.ListFile("*", loUpdateFiles, "") = False Then
         MsgBox("list files Error")
         GoTo EX
       End If
-      lsMsg = _T("檔案總數:") & CStr(loList.Count)
+      lsMsg = _T("檔案總數:") & loUpdateFiles.Count
       txtP1.AppendText(lsMsg)
       txtP1.AppendText(vbCrLf)
 
@@ -699,9 +688,8 @@ EH:
   Private Sub tagFansFTP(poFTP As FitsFTP)
     On Error GoTo EH
     Dim lsMsg As String = ""
-    Dim lsTmp As String = ""
     Dim loDir As DirectoryInfo
-    Dim loFilerOk As System.IO.FileInfo
+    Dim loFile As System.IO.FileInfo
     Dim lsFile As String
     Dim lsPath As String
 
@@ -713,19 +701,18 @@ EH:
       GoTo EX
     End If
 
-    lsTmp = ""
     loDir = New System.IO.DirectoryInfo(lsPath)
-    For Each loFilerOk In loDir.GetFiles("MENU*.txt")
-      lsFile = lsPath & "\" & loFilerOk.Name
+    For Each loFile In loDir.GetFiles("MENU*.txt")
+      lsFile = lsPath & "\" & loFile.Name
       lsMsg = lsFile
       txtP1.AppendText(lsMsg)
       txtP1.AppendText(vbCrLf)
       ' A failed upload writes the message returned by PutFile and moves on to the next file.
-      If poFTP.PutFile(lsFile, loFilerOk.Name, lsMsg) = False Then
+      If poFTP.PutFile(lsFile, loFile.Name, lsMsg) = False Then
         txtP1.AppendText("Err:" & lsMsg)
         txtP1.AppendText(vbCrLf)
       End If
-    Next loFilerOk
+    Next loFile
 
 EX:
     On Error Resume Next
@@ -737,16 +724,13 @@ EH:
 
   Private Sub cmdCheckInstallAP_Click(sender As System.Object, e As System.EventArgs) Handles cmdCheckInstallAP.Click
     On Error GoTo EH
-    Dim lsProgram As String = ""
     Dim lsMsg As String = ""
-    Dim lsTmp As String
+    Dim lsLine As String
     Dim lsVer As String
-    Dim lsSub As String
-    Dim lsLagType As String
     Dim lsStartPath As String
 
     txtP1.Text = ""
-    lsTmp = "============================================================="
+    lsLine = "============================================================="
     lsMsg = "主機名稱:" & System.Environment.MachineName
     txtP1.AppendText(lsMsg)
     txtP1.AppendText(vbCrLf)
@@ -756,7 +740,7 @@ EH:
     txtP1.AppendText(lsMsg)
     txtP1.AppendText(vbCrLf)
 
-    txtP1.AppendText(lsTmp)
+    txtP1.AppendText(lsLine)
     txtP1.AppendText(vbCrLf)
 
     ' Lists the current user's Startup folder by file name without extension. "desktop" is
@@ -777,7 +761,7 @@ EH:
             txtP1.AppendText(vbCrLf)
         End Select
       Next
-      txtP1.AppendText(lsTmp)
+      txtP1.AppendText(lsLine)
       txtP1.AppendText(vbCrLf)
     End If
 
@@ -786,7 +770,7 @@ EH:
     If LLID = "GB" Then
       lsMsg = "C:\APClient\APClient"
       CheckProg(lsMsg, _T("AP7前台(P)"))
-      txtP1.AppendText(lsTmp)
+      txtP1.AppendText(lsLine)
       txtP1.AppendText(vbCrLf)
     End If
 
@@ -805,13 +789,13 @@ EH:
   ''' Returns True only when Open succeeds. The connection is held for half a second before closing.
   ''' Any exception, including a malformed connection string, gives False.
   ''' </summary>
-  Private Function TestSQLConn(psCntStr As Object) As Boolean
+  Private Function TestSQLConn(psCntStr As String) As Boolean
     Try
-      Dim cnSpt As New SqlConnection(psCntStr)
-      cnSpt.Open()
+      Dim cnSQL As New SqlConnection(psCntStr)
+      cnSQL.Open()
       Call DoEvents()
       Pause(0.5)
-      cnSpt.Close()
+      cnSQL.Close()
     Catch ex As Exception
       Return False
     End Try
