@@ -13,7 +13,6 @@ Partial Public Class fmMain
         On Error GoTo ErrorHandler
         Dim strMsg = ""
         Dim ConStr As String
-        Dim strTmp = ""
         Dim Line = "============================================================="
         Dim xSQLSAPW = getIni(gINIFile, "SQL", "saPassword", "YOUR_SA_PASSWORD")
 
@@ -114,8 +113,6 @@ ErrorHandler:
     Private Sub CheckProg(ByVal psProgPath As String, ByVal psProgName As String)
         On Error GoTo ErrorHandler
 
-        Dim bResult As Boolean
-        Dim strMsg = ""
         Dim GCNT, strSource As String
         Dim str = ""
         Dim ProgFile, iniFile As String
@@ -125,7 +122,6 @@ ErrorHandler:
         txtP1.AppendText(str)
         txtP1.AppendText(ControlChars.NewLine)
 
-        bResult = False
         ProgFile = psProgPath & ".exe"
         iniFile = psProgPath & ".ini"
 
@@ -179,9 +175,9 @@ ErrorHandler:
         On Error GoTo ErrorHandler
         Dim strMsg = ""
         Dim str = ""
-        Dim list1 As List(Of String)
-        Dim list2 As List(Of String)
-        Dim ftp1 As FitsFTP
+        Dim loMenuFiles As List(Of String)
+        Dim loShowFiles As List(Of String)
+        Dim FTP As FitsFTP
 
         Dim Line = "============================================================="
 
@@ -231,8 +227,8 @@ ErrorHandler:
         txtP1.AppendText("=============================================================")
         txtP1.AppendText(ControlChars.NewLine)
 
-        ftp1 = New FitsFTP("127.0.0.1", "store", getIni(gINIFile, "FTP", "storePassword", "YOUR_FTP_PASSWORD"), "", "")
-        If Not ftp1.Open() Then
+        FTP = New FitsFTP("127.0.0.1", "store", getIni(gINIFile, "FTP", "storePassword", "YOUR_FTP_PASSWORD"), "", "")
+        If Not FTP.Open() Then
             str = _T("本機FTP登入測試失敗", "")
             txtP1.AppendText(str)
             txtP1.AppendText(ControlChars.NewLine)
@@ -245,28 +241,28 @@ ErrorHandler:
         txtP1.AppendText("=============================================================")
         txtP1.AppendText(ControlChars.NewLine)
 
-        If Not ftp1.ChDir("/menudata") Then
+        If Not FTP.ChDir("/menudata") Then
             MsgBox("menudata Error")
-            ftp1.Close()
+            FTP.Close()
             Exit Sub
         End If
 
-        list1 = New List(Of String)
+        loMenuFiles = New List(Of String)
         ' Only *.jpg names are listed, so other file types in the folder are not in either total.
-        If Not ftp1.ListFile("*.jpg", list1, "") Then
+        If Not FTP.ListFile("*.jpg", loMenuFiles, "") Then
             MsgBox("list menudata Error")
-            ftp1.Close()
+            FTP.Close()
             Exit Sub
         End If
 
-        str = _T("單品圖檔總數:", "") & list1.Count
+        str = _T("單品圖檔總數:", "") & loMenuFiles.Count
         txtP1.AppendText(str)
         txtP1.AppendText(ControlChars.NewLine)
         ' Close ends the session, so the connection is opened again before /showdata is listed. A
         ' failed reopen stops before the second count.
-        ftp1.Close()
+        FTP.Close()
 
-        If Not ftp1.Open() Then
+        If Not FTP.Open() Then
             str = _T("本機FTP登入測試失敗", "")
             txtP1.AppendText(str)
             txtP1.AppendText(ControlChars.NewLine)
@@ -275,35 +271,35 @@ ErrorHandler:
             Exit Sub
         End If
 
-        If Not ftp1.ChDir("/showdata") Then
+        If Not FTP.ChDir("/showdata") Then
             MsgBox("showdata Error")
-            ftp1.Close()
+            FTP.Close()
             Exit Sub
         End If
 
-        list2 = New List(Of String)
-        If Not ftp1.ListFile("*.jpg", list2, "") Then
+        loShowFiles = New List(Of String)
+        If Not FTP.ListFile("*.jpg", loShowFiles, "") Then
             MsgBox("list showdata Error")
-            ftp1.Close()
+            FTP.Close()
             Exit Sub
         End If
-        str = _T("展示圖檔總數:", "") & list2.Count
+        str = _T("展示圖檔總數:", "") & loShowFiles.Count
         txtP1.AppendText(str)
         txtP1.AppendText(ControlChars.NewLine)
         txtP1.AppendText("=============================================================")
         txtP1.AppendText(ControlChars.NewLine)
-        ftp1.Close()
+        FTP.Close()
 
         ' The file names are printed only after both totals, and only when both listings
         ' succeeded.
-        For Each fn As String In list1
+        For Each fn As String In loMenuFiles
             str = _T("單品圖檔=>", "") & fn
             txtP1.AppendText(str)
             txtP1.AppendText(ControlChars.NewLine)
         Next
         txtP1.AppendText("=============================================================")
         txtP1.AppendText(ControlChars.NewLine)
-        For Each fn As String In list2
+        For Each fn As String In loShowFiles
             str = _T("展示圖檔=>", "") & fn
             txtP1.AppendText(str)
             txtP1.AppendText(ControlChars.NewLine)
@@ -323,10 +319,8 @@ ErrorHandler:
     Private Sub cmdUDLTest_Click(sender As System.Object, e As System.EventArgs) Handles cmdUDLTest.Click
         On Error GoTo ErrorHandler
 
-        Dim strMsg = ""
         Dim ConStr As String
 
-        Dim str = ""
         Dim sFile As String
 
         txtP1.Text = ""
@@ -342,7 +336,7 @@ ErrorHandler:
             writer1.WriteLine(ConStr)
         End Using
 
-        sFile = "" & App.Path & "\BK35Menu.udl"
+        sFile = App.Path & "\BK35Menu.udl"
         ' Opening the .udl shows the Data Link dialog, where the connection can be tried by hand.
         ' BKSQL.udl is written only after this call returns.
         ShellAndWait(sFile, AppWinStyle.NormalFocus, 0)
@@ -355,7 +349,7 @@ ErrorHandler:
             writer2.WriteLine(ConStr)
         End Using
 
-        sFile = "" & App.Path & "\BKSQL.udl"
+        sFile = App.Path & "\BKSQL.udl"
         ShellAndWait(sFile, AppWinStyle.NormalFocus, 0)
 
 
@@ -384,35 +378,33 @@ ErrorHandler:
         ' line reads application,section,name,value. If the key does not exist, OpenSubKey returns
         ' Nothing.
         Dim BaseKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\VB and VBA Program Settings\", False)
-        Dim SubKey1, SubKey2 As RegistryKey
-        Dim SubKeyList1(), SubKeyList2(), ValueNameList() As String
-        Dim BaseKeyName, Str2, ValueName As String
-        Dim sTmp, strTotalStr As String
+        Dim AppKey, SectionKey As RegistryKey
+        Dim AppNames(), SectionNames(), ValueNameList() As String
+        Dim AppName, SectionName, ValueName As String
+        Dim sTmp As String
 
         txtP4.Clear()
-        strTotalStr = ""
 
-        SubKeyList1 = BaseKey.GetSubKeyNames()
-        For Each BaseKeyName In SubKeyList1
+        AppNames = BaseKey.GetSubKeyNames()
+        For Each AppName In AppNames
             ' Under Option Compare Text this skips "ID_KIT" in any case. Values stored directly
             ' under an application key, and keys below a section, are not listed.
-            If BaseKeyName <> "ID_KIT" Then
-                SubKey1 = BaseKey.OpenSubKey(BaseKeyName)
+            If AppName <> "ID_KIT" Then
+                AppKey = BaseKey.OpenSubKey(AppName)
 
-                SubKeyList2 = SubKey1.GetSubKeyNames()
-                For Each Str2 In SubKeyList2
-                    SubKey2 = SubKey1.OpenSubKey(Str2)
+                SectionNames = AppKey.GetSubKeyNames()
+                For Each SectionName In SectionNames
+                    SectionKey = AppKey.OpenSubKey(SectionName)
 
-                    ValueNameList = SubKey2.GetValueNames()
+                    ValueNameList = SectionKey.GetValueNames()
                     For Each ValueName In ValueNameList
-                        sTmp = BaseKeyName & "," & Str2 & "," & ValueName & "," & SubKey2.GetValue(ValueName)
+                        sTmp = AppName & "," & SectionName & "," & ValueName & "," & SectionKey.GetValue(ValueName)
                         txtP4.AppendText(sTmp)
                         txtP4.AppendText(ControlChars.NewLine)
-                        strTotalStr = strTotalStr & sTmp & ControlChars.NewLine
                     Next
-                    SubKey2.Close()
+                    SectionKey.Close()
                 Next
-                SubKey1.Close()
+                AppKey.Close()
             End If
         Next
 
@@ -498,9 +490,9 @@ ErrorHandler:
     End Sub
 
     Private Sub cmdControl_Click(sender As System.Object, e As System.EventArgs) Handles cmdControl.Click
-        Dim realpath As String
-        realpath = "Control.exe"
-        Process.Start(realpath)
+        Dim lgExe As String
+        lgExe = "Control.exe"
+        Process.Start(lgExe)
     End Sub
 
     Private Sub cmdTestTM_Click(sender As System.Object, e As System.EventArgs) Handles cmdTestTM.Click
@@ -511,11 +503,10 @@ ErrorHandler:
 
         Dim strPort As String
         Dim strMsg = ""
-        ' Dim bytens(10) gives 11 bytes, indices 0 to 10. Each block below sets all of them before
+        ' Dim bytNV(10) gives 11 bytes, indices 0 to 10. Each block below sets all of them before
         ' sending.
-        Dim bytens(10) As Byte
+        Dim bytNV(10) As Byte
         Dim strTMP As String
-        Dim str = ""
 
         strPort = cboPrinter.Text
 
@@ -530,19 +521,19 @@ ErrorHandler:
         EP_Put(strPort, hndl, strTMP)
 
         '//測試NVRAM指令模式
-        bytens(0) = &H1D
-        bytens(1) = &H28
-        bytens(2) = &H4C
-        bytens(3) = &H6
-        bytens(4) = &H0
-        bytens(5) = &H30
-        bytens(6) = &H45
-        bytens(7) = &H20
-        bytens(8) = &H20
-        bytens(9) = &H1
-        bytens(10) = &H1
+        bytNV(0) = &H1D
+        bytNV(1) = &H28
+        bytNV(2) = &H4C
+        bytNV(3) = &H6
+        bytNV(4) = &H0
+        bytNV(5) = &H30
+        bytNV(6) = &H45
+        bytNV(7) = &H20
+        bytNV(8) = &H20
+        bytNV(9) = &H1
+        bytNV(10) = &H1
 
-        EP_Put(strPort, hndl, bytens)
+        EP_Put(strPort, hndl, bytNV)
 
         strTMP = ""
         strTMP = strTMP & vbLf
@@ -553,18 +544,18 @@ ErrorHandler:
         EP_Put(strPort, hndl, strTMP)
 
         '//測試NVRAM指令模式
-        bytens(0) = &H1D
-        bytens(1) = &H28
-        bytens(2) = &H4C
-        bytens(3) = &H6
-        bytens(4) = &H0
-        bytens(5) = &H30
-        bytens(6) = &H45
-        bytens(7) = &H20
-        bytens(8) = &H30
-        bytens(9) = &H1
-        bytens(10) = &H1
-        EP_Put(strPort, hndl, bytens)
+        bytNV(0) = &H1D
+        bytNV(1) = &H28
+        bytNV(2) = &H4C
+        bytNV(3) = &H6
+        bytNV(4) = &H0
+        bytNV(5) = &H30
+        bytNV(6) = &H45
+        bytNV(7) = &H20
+        bytNV(8) = &H30
+        bytNV(9) = &H1
+        bytNV(10) = &H1
+        EP_Put(strPort, hndl, bytNV)
         strTMP = ""
         strTMP = strTMP & vbLf
         strTMP = strTMP + _T("EP_NVRAM 測試: (48, 48) ", "") & vbLf
@@ -574,18 +565,18 @@ ErrorHandler:
         EP_Put(strPort, hndl, strTMP)
 
         '//測試NVRAM指令模式
-        bytens(0) = &H1D
-        bytens(1) = &H28
-        bytens(2) = &H4C
-        bytens(3) = &H6
-        bytens(4) = &H0
-        bytens(5) = &H30
-        bytens(6) = &H45
-        bytens(7) = &H30
-        bytens(8) = &H30
-        bytens(9) = &H1
-        bytens(10) = &H1
-        EP_Put(strPort, hndl, bytens)
+        bytNV(0) = &H1D
+        bytNV(1) = &H28
+        bytNV(2) = &H4C
+        bytNV(3) = &H6
+        bytNV(4) = &H0
+        bytNV(5) = &H30
+        bytNV(6) = &H45
+        bytNV(7) = &H30
+        bytNV(8) = &H30
+        bytNV(9) = &H1
+        bytNV(10) = &H1
+        EP_Put(strPort, hndl, bytNV)
 
         strTMP = ""
         strTMP = "" & Chr(27) & "a" & Chr(1)
@@ -594,12 +585,12 @@ ErrorHandler:
 
         EP_Put(strPort, hndl, strTMP)
 
-        Dim aa As String
-        aa = "http://203.0.113.37/download/產品手冊文件"
-        EP_Put(strPort, hndl, EPSON_TM.ESC_QRCode_CMD(50, 6, 49, aa))
+        Dim strURL As String
+        strURL = "http://203.0.113.37/download/產品手冊文件"
+        EP_Put(strPort, hndl, EPSON_TM.ESC_QRCode_CMD(50, 6, 49, strURL))
         strTMP = vbLf
         strTMP = strTMP & vbLf
-        strTMP = strTMP & aa & vbLf
+        strTMP = strTMP & strURL & vbLf
         strTMP = strTMP & "------------------------------" & vbLf
         strTMP = strTMP & vbCrLf
         EP_Put(strPort, hndl, strTMP)
@@ -618,8 +609,7 @@ ErrorHandler:
         EP_Put(strPort, hndl, strTMP)
 
         strTMP = ""
-        ' vbTab supplies the byte value 9 as the parameter after ESC d; it is not meant as a tab.
-        strTMP = strTMP & "" & Chr(27) & "d" & vbTab
+        strTMP = strTMP & "" & Chr(27) & "d" & Chr(9)
         '//切刀
         strTMP = strTMP & "" & Chr(27) & "i"
 
@@ -710,7 +700,6 @@ ErrorHandler:
         Dim str = ""
         Dim runstr As String
         Dim vncpath As String
-        Dim strTMP = ""
 
 
         If txtVNC_ID.Text.Length < 1 Then
@@ -763,7 +752,6 @@ ErrorHandler:
         Dim str = ""
         Dim runstr As String
         Dim vncpath As String
-        Dim strTMP = ""
 
         If txtVNC_ID.Text.Length < 1 Then
             str = _T("必需輸入連線ID", "")
@@ -828,18 +816,18 @@ ErrorHandler:
     Private Sub WriteNewID()
         On Error GoTo ErrorHandler
         Dim myfile As String
-        Dim TList As String = ""
+        Dim sLine As String = ""
         Dim oReader As StreamReader
-        Dim mid As String = ""
+        Dim sPrefix As String = ""
 
 
         myfile = App.Path & "\ID.txt"
-        mid = txtVNC_ID.Text & ","
+        sPrefix = txtVNC_ID.Text & ","
         oReader = New StreamReader(New FileStream(myfile, FileMode.OpenOrCreate), System.Text.Encoding.Default)
         Do While oReader.EndOfStream <> True
-            TList = oReader.ReadLine
+            sLine = oReader.ReadLine
 
-            If mid = LeftFS(TList, mid.Length) Then
+            If sPrefix = LeftFS(sLine, sPrefix.Length) Then
                 oReader.Close()
                 Exit Sub
             End If
@@ -862,8 +850,6 @@ ErrorHandler:
 
     Private Sub cmdSwitchRepeater_Click(sender As System.Object, e As System.EventArgs) Handles cmdSwitchRepeater.Click
         On Error GoTo ErrorHandler
-        Dim str = ""
-        Dim strTMP = ""
 
         ' Toggles between the two repeaters. Any other text, including empty, switches to
         ' relay.example.
@@ -888,8 +874,6 @@ ErrorHandler:
 
     Private Sub tabPage_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles tabPage.SelectedIndexChanged
         On Error GoTo ErrorHandler
-        Dim str = ""
-        Dim strTMP = ""
 
         Select Case tabPage.SelectedIndex
             ' Index 5 is taken to be the page holding txtVNC_ID, so reordering the tabs moves this
@@ -911,8 +895,6 @@ ErrorHandler:
 #Region "Comm"
     Private Sub cmdSelect_Click(sender As System.Object, e As System.EventArgs) Handles cmdSelect.Click
         On Error GoTo ErrorHandler
-        Dim str = ""
-        Dim strTMP = ""
         Dim CID = ""
 
         fmList.ShowForm(CID)
@@ -933,7 +915,6 @@ ErrorHandler:
     Private Sub lblDate_DoubleClick(sender As System.Object, e As System.EventArgs) Handles lblDate.DoubleClick
         On Error GoTo ErrorHandler
         Dim str = ""
-        Dim strTMP = ""
 
         If FileExists(gLOGFile) Then
             OpenTxtFile(gLOGFile)
