@@ -14,7 +14,6 @@ Partial Public Class fmMain
     Private Sub lblMode_DoubleClick(sender As Object, e As EventArgs) Handles lblMode.DoubleClick
         On Error GoTo ErrHandler
         Dim lsMsg As String = ""
-        Dim lsTemp As String = ""
         If FileExists(gERRFile) Then
             OpenTxtFile(gERRFile)
         Else
@@ -36,7 +35,6 @@ ErrHandler:
         Dim lsMsg As String = ""
         Dim lsTemp As String
         Dim lsRepeater As String
-        Dim lsInfo As String = ""
         lsTemp = ""
         If txtVNC_ID.Text.Length < 1 Then
             lsMsg = _T("必需輸入服務ID", "")
@@ -98,7 +96,6 @@ ErrHandler:
     Private Sub cmdRemoveVNCService_Click(sender As System.Object, e As System.EventArgs) Handles cmdRemoveVNCService.Click
         On Error GoTo ErrHandler
         Dim lsMsg As String = ""
-        Dim lsTemp As String = ""
         cmdRemoveVNCService.Visible = False
         DoEvents()
         VNCremoveService()
@@ -285,15 +282,15 @@ ErrHandler:
         Dim objRegKeyPrinters As Microsoft.Win32.RegistryKey
 
         Dim lsPrinter As String
-        Dim Arr As String()
+        Dim lsKeys As String()
 
         'REGEDIT :HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Control\Print\Printers\
         objRegKeyPrinters = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Control\Print\Printers\")
         cboPrinter.Items.Clear()
-        Arr = objRegKeyPrinters.GetSubKeyNames()
+        lsKeys = objRegKeyPrinters.GetSubKeyNames()
         objRegKeyPrinters.Close()
 
-        For Each lsPrinter In Arr   ' 走訪所有Key 
+        For Each lsPrinter In lsKeys   ' 走訪所有Key 
             cboPrinter.Items.Add(lsPrinter)
         Next
         cboPrinter.DroppedDown = True
@@ -316,7 +313,7 @@ ErrHandler:
         Dim lsInfo As String
         Dim hOutput As IntPtr
         Dim lsPrinter As String
-        Dim RecvData As Byte()
+        Dim lbData As Byte()
 
         With New OpenFileDialog
             .InitialDirectory = App.Path
@@ -349,9 +346,9 @@ ErrHandler:
             GoTo ExitSub
         End If
         'read the bytes from the file 
-        RecvData = File.ReadAllBytes(lsFile)
+        lbData = File.ReadAllBytes(lsFile)
 
-        EP_Put(lsPrinter, hOutput, RecvData)
+        EP_Put(lsPrinter, hOutput, lbData)
 
         lsInfo = ""
 
@@ -426,7 +423,6 @@ ErrHandler:
         Dim lsPrinter As String
         Dim lsBarCode As String
         Dim lsQrCode As String
-        Dim lsQrCode2 As String
 
         lsInfo = ""
         lsPrinter = psPrinter
@@ -439,41 +435,39 @@ ErrHandler:
         lsTemp = Chr(27) & "@"                      '//初始化
         EP_Put(lsPrinter, hOutput, lsTemp)
 
-        Dim lsCmpnyNM As Object = "公司寶號(Head0)"
-        Dim lsTaxID As Object = ""
-        EP_Put(lsPrinter, hOutput, ESC_PageSet_CMD(&H34S, 74.5, 0))
+        Dim lsTaxID As String = ""
+        EP_Put(lsPrinter, hOutput, ESC_PageSet_CMD(52, 74.5, 0))
         EP_Put(lsPrinter, hOutput, Print_NV_Data(1.45, 0, 32, 32, 1, 1, 0, 0, 8))
         lsTemp = " 電子發票證明聯"
         EP_Put(lsPrinter, hOutput, ESC_Prn_CMD(3.5, 1, 0, 1, 1, 1, 0, lsTemp))
         lsTemp = "  " & 2000 & "年" & "01-02" & "月"
         EP_Put(lsPrinter, hOutput, ESC_Prn_CMD(5.3, 1, 0, 1, 1, 1, 0, lsTemp))
         lsTemp = "AA" & "-" & "88880001"
-        EP_Put(lsPrinter, hOutput, ESC_Prn_CMD(&H7S, 1, 0, 1, 1, 2, 0, lsTemp))
+        EP_Put(lsPrinter, hOutput, ESC_Prn_CMD(7, 1, 0, 1, 1, 2, 0, lsTemp))
         lsTemp = "2000" & "-" & "01" & "-" & "01" & " " & "12:00:00" & " " & "測試"
-        EP_Put(lsPrinter, hOutput, ESC_Prn_CMD(&H8S, 1, 0, 1, 0, 0, 0, lsTemp))
+        EP_Put(lsPrinter, hOutput, ESC_Prn_CMD(8, 1, 0, 1, 0, 0, 0, lsTemp))
         lsInfo = "隨機碼:" & "9999" & FixLenRight("總計:" & 9999, 22)
-        EP_Put(lsPrinter, hOutput, ESC_Prn_CMD(&H9S, 1, 0, 1, 0, 0, 0, lsInfo))
+        EP_Put(lsPrinter, hOutput, ESC_Prn_CMD(9, 1, 0, 1, 0, 0, 0, lsInfo))
 
         lsInfo = "賣方:" & RightFS(lsTaxID, 8)
-        EP_Put(lsPrinter, hOutput, ESC_Prn_CMD(&HAS, 1, 0, 1, 0, 0, 0, lsInfo))
+        EP_Put(lsPrinter, hOutput, ESC_Prn_CMD(10, 1, 0, 1, 0, 0, 0, lsInfo))
         ''144*32 BarCode
         lsBarCode = "200001AA888800019999"
-        EP_Put(lsPrinter, hOutput, ESC_Locate_Bar_CMD(&HBS, 4))
+        EP_Put(lsPrinter, hOutput, ESC_Locate_Bar_CMD(11, 4))
         EP_Put(lsPrinter, hOutput, ESC_Barcode_CMD(0, 0, 50, 1, 69, lsBarCode))
         ''26*26*2 QrCode
         lsQrCode = "AM65800801101041850970000301800003280000000007053786+Jx3FFp7HtLQp7HtLHKDVLQHtLHKHKDVLQ=============="
-        lsQrCode2 = lsQrCode
         EP_Put(lsPrinter, hOutput, ESC_Locate_QR_CMD(13, 4))
         EP_Put(lsPrinter, hOutput, ESC_QRCode_CMD(50, 4, 48, lsQrCode))
         EP_Put(lsPrinter, hOutput, ESC_Locate_QR_CMD(13, 20))
-        EP_Put(lsPrinter, hOutput, ESC_QRCode_CMD(50, 4, 48, lsQrCode2))
+        EP_Put(lsPrinter, hOutput, ESC_QRCode_CMD(50, 4, 48, lsQrCode))
 
         '這行不能變小
         lsTemp = "** 退貨請憑紙本電子發票正本辦理 **"
         EP_Put(lsPrinter, hOutput, ESC_Prn_CMD(18.8, 1, 0, 1, 0, 0, 0, lsTemp))
         lsTemp = _T("店代號", "") & "(001)" & _T(" 帳單:", "") & _T("000101-001 測試用", "")
         EP_Put(lsPrinter, hOutput, ESC_Prn_CMD(19.7, 1, 0, 1, 0, 0, 0, lsTemp))
-        EP_Put(lsPrinter, hOutput, Chr(12))  'OFF
+        EP_Put(lsPrinter, hOutput, vbFormFeed)  'OFF
         EP_Put(lsPrinter, hOutput, ESC_CutPaper_CMD(66, 0))
 
 ExitSub:
