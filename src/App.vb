@@ -36,10 +36,9 @@ Class App
 
     Public Shared ReadOnly Property PrevInstance As Boolean
         Get
-            Dim ModuleName = EXEName
             ' The list includes this process, so more than one entry means another copy is
             ' running; any process with the same name also counts.
-            Dim Processes = Process.GetProcessesByName(ModuleName)
+            Dim Processes = Process.GetProcessesByName(EXEName)
             If Processes.Length > 1 Then Return True
             Return False
         End Get

@@ -27,14 +27,12 @@ Partial Public Class fmMain
         On Error GoTo L1
         Dim ipEntry As IPHostEntry
         Dim curIPAddress As IPAddress
-        Dim sTmp As String
         Dim sIP As String = ""
 
         ipEntry = Dns.GetHostEntry(psHostName)
         For Each curIPAddress In ipEntry.AddressList
             If (curIPAddress.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork) Then
-                sTmp = curIPAddress.ToString
-                Return sTmp
+                Return curIPAddress.ToString
             End If
         Next
 
@@ -50,7 +48,7 @@ L1:     ErrorSave("getIP", "")
         On Error GoTo L1
         Dim oToolTip As ToolTip = New ToolTip()
         Dim objCultureInfo As CultureInfo
-        Dim sID As String
+        Dim sMachineName As String
         Dim sTmp As String
 
         oToolTip.SetToolTip(lblProgID, My.Application.Info.Version.ToString)
@@ -147,14 +145,14 @@ L1:     ErrorSave("getIP", "")
             lstCMD.Items.Add("EpsonPrinterStatus COM3")
         End If
 
-        sID = Environment.MachineName
+        sMachineName = Environment.MachineName
 
         ' This overrides the server names set in both LLID branches above. Names starting with
         ' SERVER or CTXPVM, in any case, use this machine's own name. Every other machine falls
         ' back to SERVER101.
-        If LeftFS(UCase(sID), 6) = "SERVER" Then
+        If LeftFS(UCase(sMachineName), 6) = "SERVER" Then
             txtPOSServer.Text = System.Environment.MachineName
-        ElseIf LeftFS(UCase(sID), 6) = "CTXPVM" Then
+        ElseIf LeftFS(UCase(sMachineName), 6) = "CTXPVM" Then
             txtPOSServer.Text = System.Environment.MachineName
         Else
             txtPOSServer.Text = "SERVER101"
@@ -257,7 +255,6 @@ L1:     ErrorProc("InitForm:")
         Dim sTmp As String = ""
         Dim sExePath As String
         Dim sPRGParam As String
-        Dim sCMDParam As String = ""
 
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
@@ -297,7 +294,6 @@ L1:     ErrorProc("VNCinstallService")
         Dim sTmp As String = ""
         Dim sExePath As String
         Dim sPRGParam As String
-        Dim sCMDParam As String = ""
 
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 

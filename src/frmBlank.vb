@@ -20,7 +20,7 @@ L1:
         ErrorProc("InitForm:") : GoTo L0 : Resume Next
     End Sub
 
-    Private Sub fmBlank_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmBlank_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
     End Sub
 
