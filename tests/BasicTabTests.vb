@@ -2,7 +2,7 @@ Option Compare Text
 
 Imports Microsoft.Win32
 
-''' <summary>基本作業 and the printers' registry: the jobs that read this machine's POS setup.</summary>
+''' <summary>基本作業 and the printers' registry: the buttons that read this machine's POS setup.</summary>
 Public Class BasicTabTests
     Implements IDisposable
 

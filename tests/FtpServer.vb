@@ -1,7 +1,7 @@
 Option Compare Text
 
 ''' <summary>
-''' pure-ftpd (Debian's package) on 127.0.0.1:21 for the FTP jobs: user tester, password secret,
+''' pure-ftpd (Debian's package) on 127.0.0.1:21 for the FTP buttons: user tester, password secret,
 ''' with /StoreDD (two files) and /Update (one file, named as the running program) under its root.
 ''' </summary>
 Public Class FtpServer

@@ -1,6 +1,6 @@
 Option Compare Text
 
-''' <summary>The rules of bmBase and bmSystem that the jobs rest on.</summary>
+''' <summary>The rules of bmBase and bmSystem that the form's buttons rest on.</summary>
 Public Class HelperTests
 
     <Fact>
