@@ -370,11 +370,9 @@ EH:
 
   Private Sub cmdCMD_Click(sender As System.Object, e As System.EventArgs) Handles cmdCMD.Click
     Dim lsCmd As String
-    Dim lsTmp As String
-    lsTmp = txtCMD.Text
     ' /k keeps the console open after the command runs, so its output stays readable. The text box
     ' content is passed to cmd exactly as typed.
-    lsCmd = "/k " & lsTmp
+    lsCmd = "/k " & txtCMD.Text
     Process.Start("cmd", lsCmd)
   End Sub
 

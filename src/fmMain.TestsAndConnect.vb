@@ -578,7 +578,6 @@ ErrorHandler:
         bytNV(10) = &H1
         EP_Put(strPort, hndl, bytNV)
 
-        strTMP = ""
         strTMP = "" & Chr(27) & "a" & Chr(1)
         strTMP = strTMP & "------------------------------" & vbLf
         strTMP = strTMP & vbCrLf
